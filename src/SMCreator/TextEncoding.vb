@@ -1,0 +1,9 @@
+Namespace SMCreator
+''' <summary>
+''' Hex is 0, so an uninitialised TextEncoding value means Hex.
+''' </summary>
+Friend Enum TextEncoding As Integer
+    Hex = 0
+    Base32 = 1
+End Enum
+End Namespace
