@@ -327,7 +327,7 @@ Public Class SiteStructureForm
                 LoadXmlText(sDiag.FileName)
             End If
             ' This refresh also runs when the dialog is cancelled.
-            AppServices.Forms.Commands.FileView1.RefreshView()
+            AppServices.Forms.Commands.FileList.RefreshView()
         Catch ex As Exception
             ErrorReporter.ShowErrorInBar(ex, "Saving Sitemap")
         End Try
@@ -554,7 +554,7 @@ Public Class SiteStructureForm
     ''' Leaving the form clears the project caption in the status bar.
     ''' </summary>
     Private Sub sm_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Leave
-        AppServices.Forms.Commands.barStatusProject.Caption = ""
+        AppServices.Forms.Commands.CurrentFileItem.Caption = ""
     End Sub
 End Class
 End Namespace

@@ -239,7 +239,7 @@ Public Class frmSMC
                 Dim fv As SkySoftware.FolderViewControl.FolderView = FolderTree
                 If fv.SelectedNode.IsFolder Then
                     If fv.SelectedNode.Path.Substring(0, 1) <> "" Then
-                        sEditor_frm.RootPathBox.Text = FolderTree.SelectedNode.Path
+                        sEditor_frm.txtRoot.Text = FolderTree.SelectedNode.Path
                     End If
                 End If
             End If
@@ -345,7 +345,7 @@ Public Class frmSMC
             xNewSiteMap.Show()
             xNewSiteMap.WindowState = FormWindowState.Maximized
             ' The new sitemap's root is the folder currently selected in FolderTree.
-            xNewSiteMap.RootPathBox.Text = FolderTree.SelectedNode.Path
+            xNewSiteMap.txtRoot.Text = FolderTree.SelectedNode.Path
             ErrorStatusItem.Caption = ""
             CurrentFileItem.Caption = ""
         Catch ex As System.Exception

@@ -41,8 +41,8 @@ Public Class frmXMLView
     ''' path.
     ''' </summary>
     Private Sub frmXMLView_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        AppServices.Forms.Commands.dxBarInitial.Caption = ""
-        AppServices.Forms.Commands.dxBarBottom.Caption = ""
+        AppServices.Forms.Commands.ErrorStatusItem.Caption = ""
+        AppServices.Forms.Commands.CurrentFileItem.Caption = ""
     End Sub
     Private Sub frmXMLView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Editor.ShowLineNumbers = AppConfig.Settings.ShowLineNumbers
@@ -59,16 +59,17 @@ Public Class frmXMLView
         End Try
     End Sub
     Sub OpenSiteMap(File As String)
+        OpenXMLFile(File)
         _SiteMap = File
-        AppServices.Forms.Commands.dxBarBottom.Caption = _SiteMap
+        AppServices.Forms.Commands.CurrentFileItem.Caption = _SiteMap
     End Sub
     Private Sub tsItemSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
-        Dim str As String = AppServices.Forms.Commands.dxBarBottom.Caption
+        Dim str As String = AppServices.Forms.Commands.CurrentFileItem.Caption
         Try
             ' Saves to whatever path the main window's bottom bar shows. OpenSiteMap sets that
             ' caption and closing this form clears it; if neither has run, the bar's current
             ' caption is used.
-            Editor.FileName = AppServices.Forms.Commands.dxBarBottom.Caption
+            Editor.FileName = AppServices.Forms.Commands.CurrentFileItem.Caption
             Dim result As Boolean = Editor.Save()
         Catch ex As Exception
             ErrorReporter.ShowErrorInBar(ex, "tsItemSave_Click")
