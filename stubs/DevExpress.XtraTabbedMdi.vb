@@ -80,7 +80,7 @@ Namespace DevExpress.XtraTabbedMdi
 
         Private Sub Sync()
             For Each child As Form In _parent.MdiChildren
-                If PageOf(child) Is Nothing Then
+                If child.Visible AndAlso PageOf(child) Is Nothing Then
                     _tabs.TabPages.Add(New XtraMdiTabPage(child))
                     AddHandler child.FormClosed, AddressOf Child_FormClosed
                 End If
