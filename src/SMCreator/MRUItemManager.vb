@@ -72,7 +72,8 @@ Public Class MRUItemManager
         TMRU = AppConfig.Settings.MRU
 
         Try
-            For i As Integer = 0 To TMRU.Count - 1
+            ' The list is stored newest first, so it is added oldest first.
+            For i As Integer = TMRU.Count - 1 To 0 Step -1
                 If TMRU.Item(i) <> "" Then
                     Me.Add(CType(TMRU.Item(i), Object))
                 End If

@@ -512,9 +512,8 @@ Public Class SiteStructureForm
             'We are selecting a root node
             If currentNode.TreeView.Nodes.Contains(currentNode) Then
                 Dim index As Integer = tv.Nodes.IndexOf(currentNode)
-                ' Among root nodes, only those at index 2 or later move up, so this button never
-                ' changes the first two root positions.
-                If index > 1 Then
+                ' The first root node has no place above it.
+                If index > 0 Then
                     tv.Nodes.RemoveAt(index)
                     tv.Nodes.Insert(index - 1, currentNode)
                 End If

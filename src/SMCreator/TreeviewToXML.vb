@@ -62,10 +62,10 @@ Public Class TreeviewToXML
     Public Function killRoot(ByVal sItem As String, ByVal sRoot As String) As String
         killRoot = ""
         If Not (sItem Is Nothing) Then
-            ' Only tags containing ":\\" after the first character are made relative; any other
+            ' Only tags containing ":\" after the first character are made relative; any other
             ' tag gives an empty path.
-            If sItem.IndexOf(":\\") > 0 Then
-                ' sItem must start with sRoot, e.g. sRoot "C:\\root" and tag "C:\\root\a.txt" give
+            If sItem.IndexOf(":\") > 0 Then
+                ' sItem must start with sRoot, e.g. sRoot "C:\root" and tag "C:\root\a.txt" give
                 ' "..\..\a.txt". A tag shorter than sRoot throws.
                 sItem = sItem.Substring(sRoot.Length())
                 sItem = sItem.Replace("\", "\")
