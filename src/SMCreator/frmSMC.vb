@@ -164,6 +164,8 @@ Public Class frmSMC
             Dim blChecked As Boolean = FolderTree.SelectNode(My.Settings.LastOpenPath, Nothing, True)
             Me.Width = My.Settings.width
             Me.Height = My.Settings.height
+            ' Mono places a CenterScreen form after Load, which would move it from the stored place.
+            Me.StartPosition = FormStartPosition.Manual
             Me.Left = CInt(My.Settings.left)
             Me.Top = My.Settings.top
             TreePanel.Width = My.Settings.DockWidth
