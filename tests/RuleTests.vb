@@ -1,0 +1,170 @@
+Imports Bootstrap
+Imports DevExpress.XtraBars
+Imports SMCreator
+
+''' <summary>
+''' The rules, branches and error paths the jobs rest on.
+''' </summary>
+Public Class RuleTests
+    Inherits UiTest
+
+    <Fact>
+    Public Sub LicenceActivationIsRefusedAndTheDialogComesBack_CancelEndsWithNoMainWindow()
+        Dim dialogs As New List(Of Form)
+        Dim refusal As String = Nothing
+        Dim mainWindowShown As Boolean
+        WhileShowing(Sub() Call New AppStartup().Run(New String() {}),
+                     Function(form)
+                         mainWindowShown = mainWindowShown OrElse TypeOf form Is frmSMC
+                         If TypeOf form Is LicenseActivator Then
+                             Dim activator As LicenseActivator = CType(form, LicenseActivator)
+                             activator.KeyBox.Text = "ABCD-1234"
+                             activator.ActivateButton.PerformClick()
+                             refusal = activator.MessageLabel.Text
+                             activator.CloseButton.PerformClick()
+                         ElseIf TypeOf form Is LicenseDialog AndAlso Not dialogs.Contains(form) Then
+                             dialogs.Add(form)
+                             If dialogs.Count = 1 Then CType(form, LicenseDialog).BuyButton.PerformClick()
+                             If dialogs.Count = 2 Then CType(form, LicenseDialog).CancelBtn.PerformClick()
+                         End If
+                         Return dialogs.Count = 2
+                     End Function)
+        Assert.Contains("refused", refusal)
+        Assert.False(mainWindowShown)
+    End Sub
+
+    <Fact>
+    Public Sub KillRootMakesPathsUnderTheRootRelative_OtherTagsGiveEmptyPaths()
+        Dim tv As New TreeviewToXML()
+        Assert.Equal("..\..\shop\a.aspx", tv.killRoot("C:\site\shop\a.aspx", "C:\site"))
+        Assert.Equal("", tv.killRoot("/site/a.aspx", "/site"))
+        Assert.Equal("", tv.killRoot(Nothing, "C:\site"))
+    End Sub
+
+    <Fact>
+    Public Sub ExportNestsFoldersAndClosesEachElementItOpened()
+        Dim tree As New TreeView()
+        Dim root As TreeNode = tree.Nodes.Add("site")
+        Dim shop As TreeNode = root.Nodes.Add("shop")
+        shop.Tag = "C:\site\shop"
+        shop.Nodes.Add("cart.aspx").Tag = "C:\site\shop\cart.aspx"
+        root.Nodes.Add("index.html").Tag = "C:\site\index.html"
+        tree.Nodes.Add("ignored")
+        Dim target As String = SiteFile("sitemap-new.xml")
+
+        TreeviewToXML.exportToXml(tree, target, "C:\site")
+        Assert.Equal(New String() {"<a>", "", "<site sFilename="""">",
+                                   "<shop sFilename=""..\..\shop""><cart sFilename=""..\..\shop\cart.aspx""/></shop>",
+                                   "<index sFilename=""..\..\index.html""/></site>", "</a>"}, File.ReadAllLines(target))
+    End Sub
+
+    <Fact>
+    Public Sub ScanSkipsServiceFoldersAndMatchesExtensionsAsSubstrings()
+        For Each skipped As String In {".svn", "Bin", "logs", "Dynamic Images", "userfiles", "_private"}
+            Directory.CreateDirectory(Path.Combine(Site, "sub", skipped))
+        Next
+        File.WriteAllText(SiteFile("old.htm"), "")
+        File.WriteAllText(SiteFile("README"), "")
+        AppConfig.Settings.extensions = "html,aspx"
+        Dim form As SiteStructureForm = NewSitemapForm()
+        form.tsbSiteStructure.PerformClick()
+
+        Dim root As TreeNode = form.tvSite.Nodes(0)
+        Assert.Equal(New String() {"page.aspx"}, root.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(node) node.Text).ToArray())
+        Assert.Equal(New String() {"README", "index.html", "old.htm"},
+                     root.Nodes.Cast(Of TreeNode)().Skip(1).Select(Function(node) node.Text).OrderBy(Function(name) name, StringComparer.Ordinal).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub ScanWithNoExtensionsListsEveryFileAndReportsTheMissingShellIcons()
+        AppConfig.Settings.extensions = ""
+        Dim form As SiteStructureForm = NewSitemapForm()
+        form.tsbSiteStructure.PerformClick()
+        Assert.Equal(4, form.tvSite.Nodes(0).Nodes.Count)
+        Assert.StartsWith("Error: ", AppServices.Commands.ErrorStatusItem.Caption)
+        Assert.EndsWith("Getting Indexed Icons", AppServices.Commands.ErrorStatusItem.Caption)
+    End Sub
+
+    <Fact>
+    Public Sub NodesStayAtTheEndsOfTheirList_TheSecondRootNodeMovesUp()
+        Dim form As SiteStructureForm = NewSitemapForm()
+        Dim first As TreeNode = form.tvSite.Nodes.Add("first")
+        Dim second As TreeNode = form.tvSite.Nodes.Add("second")
+        Dim top As TreeNode = first.Nodes.Add("top")
+        Dim bottom As TreeNode = first.Nodes.Add("bottom")
+
+        form.tvSite.SelectedNode = top
+        form.tsbUp.PerformClick()
+        form.tvSite.SelectedNode = bottom
+        form.tsbDown.PerformClick()
+        Assert.Equal(New TreeNode() {top, bottom}, first.Nodes.Cast(Of TreeNode)().ToArray())
+
+        form.tvSite.SelectedNode = second
+        form.tsbUp.PerformClick()
+        Assert.Same(second, form.tvSite.Nodes(0))
+        form.tsbDown.PerformClick()
+        Assert.Same(second, form.tvSite.Nodes(1))
+    End Sub
+
+    <Fact>
+    Public Sub RecentFilesTakeEachFileOnce_AndDropTheOldestPastTheCap()
+        AppConfig.Settings.MaxMRU = 2
+        Dim window As frmSMC = MainWindow()
+        For Each name As String In {"sitemap.xml", "index.html", "sitemap.xml", "sitemap-shop.xml"}
+            window.OpenSitemapfile(SiteFile(name))
+        Next
+        Assert.Equal(New String() {SiteFile("sitemap-shop.xml"), SiteFile("sitemap.xml")},
+                     window.RecentFilesMenu.ItemLinks.Select(Function(link) link.Item.Caption).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub CheckOpenItemsFindsAnOpenFileOnlyWhileASitemapTabIsActive()
+        Dim window As frmSMC = MainWindow()
+        window.OpenSitemapfile(SiteFile("sitemap.xml"))
+        Assert.True(window.CheckOpenItems(SiteFile("sitemap.xml")))
+        Assert.Equal("This file is already open.", window.ErrorStatusItem.Caption)
+        Assert.False(window.CheckOpenItems(SiteFile("sitemap-shop.xml")))
+
+        window.NewSitemapItem.PerformClick()
+        Assert.False(window.CheckOpenItems(SiteFile("sitemap.xml")))
+    End Sub
+
+    <Fact>
+    Public Sub MalformedFilesOpenNoTabAndShowTheErrorInTheStatusBar()
+        File.WriteAllText(SiteFile("sitemap-bad.xml"), "<urlset>")
+        Dim window As frmSMC = MainWindow()
+        window.OpenSitemapfile(SiteFile("sitemap-bad.xml"))
+        Assert.StartsWith("Error: ", window.ErrorStatusItem.Caption)
+        Assert.EndsWith(" open sitemap file", window.ErrorStatusItem.Caption)
+
+        window.FileList.RefreshView()
+        FileItem(window, "sitemap-bad.xml").Selected = True
+        window.OpenXmlItem.PerformClick()
+        Assert.StartsWith("Error: ", window.ErrorStatusItem.Caption)
+        Assert.Null(window.ActiveMdiChild)
+        Assert.Null(window.MdiTabManager.SelectedPage)
+    End Sub
+
+    <Fact>
+    Public Sub EscapeClosesThePreferencesWithoutSaving_TheRecentFilesCapStopsAtTwenty()
+        Dim prefs As New frmPreferences()
+        prefs.Show()
+        prefs.ExtensionsBox.Text = "aspx"
+        Raise(prefs, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+        Assert.True(prefs.IsDisposed)
+        AppConfig.Settings.Reload()
+        Assert.Equal("", AppConfig.Settings.extensions)
+
+        Dim again As New frmPreferences()
+        again.Show()
+        again.MruSpin.Text = "50"
+        again.OkButton.PerformClick()
+        Assert.Equal(20, AppConfig.Settings.MaxMRU)
+    End Sub
+
+    Private Function NewSitemapForm() As SiteStructureForm
+        Dim window As frmSMC = MainWindow()
+        window.NewSitemapItem.PerformClick()
+        Return CType(window.ActiveMdiChild, SiteStructureForm)
+    End Function
+End Class

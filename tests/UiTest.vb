@@ -1,0 +1,77 @@
+Imports System.Reflection
+Imports Bootstrap
+Imports SMCreator
+
+''' <summary>
+''' Each test starts from the default settings and a new site folder, and closes every form it
+''' opened. The site holds sitemap.xml, sitemap-shop.xml, index.html and sub/page.aspx.
+''' </summary>
+Public MustInherit Class UiTest
+    Implements IDisposable
+
+    Protected ReadOnly Site As String = Path.Combine(Path.GetTempPath(), "smc" & Guid.NewGuid().ToString("N"))
+
+    Protected Sub New()
+        AppConfig.Settings.Reset()
+        Directory.CreateDirectory(Path.Combine(Site, "sub"))
+        File.WriteAllText(Path.Combine(Site, "sitemap.xml"), "<urlset><url><loc>home</loc></url></urlset>")
+        File.WriteAllText(Path.Combine(Site, "sitemap-shop.xml"), "<urlset><url><loc>shop</loc></url></urlset>")
+        File.WriteAllText(Path.Combine(Site, "index.html"), "<html/>")
+        File.WriteAllText(Path.Combine(Site, "sub", "page.aspx"), "")
+    End Sub
+
+    Protected Function SiteFile(ByVal name As String) As String
+        Return Path.Combine(Site, name)
+    End Function
+
+    ''' <summary>
+    ''' The main window, shown as the program shows it, with the site's folder selected.
+    ''' </summary>
+    Protected Function MainWindow() As frmSMC
+        Dim window As frmSMC = AppServices.Commands
+        window.Show()
+        window.FolderTree.SelectNode(Site, Nothing, True)
+        Application.DoEvents()
+        Return window
+    End Function
+
+    Protected Shared Function FileItem(ByVal window As frmSMC, ByVal name As String) As ListViewItem
+        Return window.FileList.Items.Cast(Of ListViewItem)().First(Function(item) item.Text = name)
+    End Function
+
+    ''' <summary>
+    ''' Calls a control's protected event method, as a user's key press or click would.
+    ''' </summary>
+    Protected Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})
+    End Sub
+
+    Protected Shared Sub DoubleClickItem(ByVal list As ListView, ByVal item As ListViewItem)
+        Raise(list, "OnMouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, item.Bounds.X + 2, item.Bounds.Y + 2, 0))
+    End Sub
+
+    ''' <summary>
+    ''' Runs show on a timer that hands each open form to answer until answer returns True.
+    ''' </summary>
+    Protected Shared Sub WhileShowing(ByVal show As Action, ByVal answer As Func(Of Form, Boolean))
+        Dim done As Boolean
+        Using timer As New Timer With {.Interval = 50}
+            AddHandler timer.Tick, Sub()
+                                       For Each form As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+                                           If Not done AndAlso form.Visible Then done = answer(form)
+                                       Next
+                                   End Sub
+            timer.Start()
+            show()
+        End Using
+        Assert.True(done)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each form As Form In Application.OpenForms.Cast(Of Form)().ToArray()
+            If Not form.IsDisposed Then form.Close()
+        Next
+        Application.DoEvents()
+        Directory.Delete(Site, True)
+    End Sub
+End Class
