@@ -368,7 +368,7 @@ Namespace DevExpress.XtraBars
                 bar.Refill()
                 Dim dock As BarDockControl = DockControls.Find(Function(d) d.Dock = side)
                 dock.Controls.Add(bar.Strip)
-                dock.Height = bar.Strip.PreferredSize.Height
+                dock.Height = Math.Max(dock.Height, bar.Strip.PreferredSize.Height)
             Next
         End Sub
 

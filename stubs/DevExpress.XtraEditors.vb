@@ -79,10 +79,14 @@ Namespace DevExpress.XtraEditors
 
     ''' <summary>
     ''' A split container: Horizontal False stacks Panel1 above Panel2, and SplitterPosition is
-    ''' where the splitter stands.
+    ''' where the splitter stands; Panel1 keeps its size when the container is resized.
     ''' </summary>
     Public Class SplitContainerControl
         Inherits SplitContainer
+
+        Public Sub New()
+            FixedPanel = FixedPanel.Panel1
+        End Sub
 
         Public Property Horizontal() As Boolean
             Get
