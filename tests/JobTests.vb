@@ -229,14 +229,4 @@ Public Class JobTests
         Raise(viewer.Editor.Controls.OfType(Of RichTextBox)().Single(), "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.Space))
         Assert.Contains("Save", offered)
     End Sub
-
-    Private Function NewSitemapForm() As SiteStructureForm
-        Dim window As frmSMC = MainWindow()
-        window.NewSitemapItem.PerformClick()
-        Return CType(window.ActiveMdiChild, SiteStructureForm)
-    End Function
-
-    Private Shared Function RecentFiles(ByVal window As frmSMC) As String()
-        Return window.RecentFilesMenu.ItemLinks.Select(Function(link) link.Item.Caption).ToArray()
-    End Function
 End Class

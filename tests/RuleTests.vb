@@ -108,13 +108,17 @@ Public Class RuleTests
 
     <Fact>
     Public Sub RecentFilesTakeEachFileOnce_AndDropTheOldestPastTheCap()
-        AppConfig.Settings.MaxMRU = 2
+        AppConfig.Settings.MaxMRU = 3
+        File.WriteAllText(SiteFile("sitemap-d.xml"), "<urlset />")
         Dim window As frmSMC = MainWindow()
-        For Each name As String In {"sitemap.xml", "index.html", "sitemap.xml", "sitemap-shop.xml"}
+        For Each name As String In {"sitemap.xml", "sitemap-shop.xml", "sitemap.xml"}
             window.OpenSitemapfile(SiteFile(name))
         Next
-        Assert.Equal(New String() {SiteFile("sitemap-shop.xml"), SiteFile("sitemap.xml")},
-                     window.RecentFilesMenu.ItemLinks.Select(Function(link) link.Item.Caption).ToArray())
+        Assert.Equal(New String() {SiteFile("sitemap.xml"), SiteFile("sitemap-shop.xml")}, RecentFiles(window))
+
+        window.OpenSitemapfile(SiteFile("index.html"))
+        window.OpenSitemapfile(SiteFile("sitemap-d.xml"))
+        Assert.Equal(New String() {SiteFile("sitemap-d.xml"), SiteFile("index.html"), SiteFile("sitemap.xml")}, RecentFiles(window))
     End Sub
 
     <Fact>
@@ -161,10 +165,4 @@ Public Class RuleTests
         again.OkButton.PerformClick()
         Assert.Equal(20, AppConfig.Settings.MaxMRU)
     End Sub
-
-    Private Function NewSitemapForm() As SiteStructureForm
-        Dim window As frmSMC = MainWindow()
-        window.NewSitemapItem.PerformClick()
-        Return CType(window.ActiveMdiChild, SiteStructureForm)
-    End Function
 End Class

@@ -35,6 +35,21 @@ Public MustInherit Class UiTest
         Return window
     End Function
 
+    ''' <summary>
+    ''' A new-sitemap form of the main window, rooted at the site.
+    ''' </summary>
+    Protected Function NewSitemapForm() As SiteStructureForm
+        Dim window As frmSMC = MainWindow()
+        window.NewSitemapItem.PerformClick()
+        Dim form As SiteStructureForm = CType(window.ActiveMdiChild, SiteStructureForm)
+        form.txtRoot.Text = Site
+        Return form
+    End Function
+
+    Protected Shared Function RecentFiles(ByVal window As frmSMC) As String()
+        Return window.RecentFilesMenu.ItemLinks.Select(Function(link) link.Item.Caption).ToArray()
+    End Function
+
     Protected Shared Function FileItem(ByVal window As frmSMC, ByVal name As String) As ListViewItem
         Return window.FileList.Items.Cast(Of ListViewItem)().First(Function(item) item.Text = name)
     End Function
