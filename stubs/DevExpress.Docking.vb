@@ -18,7 +18,6 @@ Namespace DevExpress.XtraBars.Docking
     Public Enum DockVisibility
         Visible
         Hidden
-        AutoHide
     End Enum
 
     Public Class ControlContainer

@@ -10,15 +10,12 @@ Namespace DevExpress.XtraBars
 
     Public Enum BarDockStyle
         None
-        Left
         Top
-        Right
         Bottom
     End Enum
 
     Public Enum BarCanDockStyle
         All
-        Top
         Bottom
     End Enum
 
@@ -80,11 +77,6 @@ Namespace DevExpress.XtraBars
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As LinkPersistInfo)
             MyBase.InsertItem(index, item)
-            Changed?.Invoke()
-        End Sub
-
-        Protected Overrides Sub RemoveItem(ByVal index As Integer)
-            MyBase.RemoveItem(index)
             Changed?.Invoke()
         End Sub
 

@@ -212,8 +212,6 @@ Namespace DevExpress.Utils
 
     Public Enum HorzAlignment
         [Default]
-        Near
-        Center
         Far
     End Enum
 

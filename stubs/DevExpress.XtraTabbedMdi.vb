@@ -10,7 +10,6 @@ Namespace DevExpress.XtraTab
     Public Enum TabOrientation
         [Default]
         Horizontal
-        Vertical
     End Enum
 End Namespace
 

@@ -14,12 +14,7 @@ Namespace Licensing
 
     Public Class LicenseSource
         Public Sub New(ByVal parameters As String, ByVal folder As String)
-            Me.Parameters = parameters
-            Me.Folder = folder
         End Sub
-
-        Public ReadOnly Property Parameters() As String
-        Public ReadOnly Property Folder() As String
 
         ''' <summary>
         ''' The licence installed for this program: there is none.

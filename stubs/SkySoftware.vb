@@ -217,19 +217,13 @@ Namespace SkySoftware.FolderViewControl
         ''' </summary>
         Public Function SelectNode(ByVal path As String, ByVal root As Object, ByVal expand As Boolean) As Boolean
             If String.IsNullOrEmpty(path) OrElse Not Directory.Exists(path) Then Return False
-            Dim target As String = IO.Path.GetFullPath(path).TrimEnd(IO.Path.DirectorySeparatorChar)
+            Dim separator As Char = IO.Path.DirectorySeparatorChar
+            Dim target As String = IO.Path.GetFullPath(path).TrimEnd(separator)
             Dim node As FolderNode = CType(Nodes(0), FolderNode)
-            Do
-                Dim nodePath As String = node.Path.TrimEnd(IO.Path.DirectorySeparatorChar)
-                If String.Equals(nodePath, target, StringComparison.Ordinal) Then Exit Do
+            Do Until node.Path.TrimEnd(separator) = target
                 node.LoadFolders()
-                Dim inner As FolderNode = Nothing
-                For Each child As FolderNode In node.Nodes
-                    If target.StartsWith(child.Path & IO.Path.DirectorySeparatorChar, StringComparison.Ordinal) OrElse
-                       String.Equals(child.Path, target, StringComparison.Ordinal) Then inner = child
-                Next
-                If inner Is Nothing Then Return False
-                node = inner
+                node = node.Nodes.Cast(Of FolderNode)().FirstOrDefault(Function(child) target = child.Path OrElse target.StartsWith(child.Path & separator, StringComparison.Ordinal))
+                If node Is Nothing Then Return False
             Loop
             If expand Then node.Expand()
             MyBase.SelectedNode = node
