@@ -154,6 +154,8 @@ Namespace DevExpress.XtraBars
             Dim view As ToolStripItem = CreateView(inStatusBar)
             view.Text = Caption
             AddHandler view.Click, Sub(sender, e) PerformClick()
+            ' Views a menu refill took away are dropped, so they are not kept or renamed.
+            Views.RemoveAll(Function(old) old.Owner Is Nothing OrElse Not old.Owner.Items.Contains(old))
             Views.Add(view)
             items.Add(view)
         End Sub
