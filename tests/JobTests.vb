@@ -130,6 +130,20 @@ Public Class JobTests
         Dim shown As smNode = Assert.IsType(Of smNode)(form.pg1.SelectedObject)
         Assert.Equal("about", shown.Title)
         Assert.Equal("..\..\about.aspx", shown.URL)
+
+        Dim folder As TreeNode = root.Nodes(0)
+        Dim page As TreeNode = folder.Nodes(0)
+        form.tvSite.SelectedNode = folder
+        For Each answer As String In {"No", "Yes"}
+            WhileShowing(Sub() form.mnuDelete.PerformClick(),
+                         Function(box)
+                             Dim button As Button = box.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = answer)
+                             If button IsNot Nothing Then button.PerformClick()
+                             Return button IsNot Nothing
+                         End Function)
+            Assert.Equal(answer = "No", root.Nodes.Contains(folder))
+        Next
+        Assert.Null(page.TreeView)
     End Sub
 
     <Fact>

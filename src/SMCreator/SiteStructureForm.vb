@@ -128,7 +128,7 @@ Public Class SiteStructureForm
             If result = vbYes Then
                 ' Remove detaches the node from wherever it sits, taking all its descendants with
                 ' it.
-                tvSite.Nodes.Remove(tvSite.SelectedNode)
+                tvSite.SelectedNode.Remove()
             End If
         Catch ex As Exception
             ErrorReporter.ShowErrorInBar(ex, "Deleting Item")
