@@ -7,8 +7,37 @@ Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraEditors
 
+    ''' <summary>
+    ''' Mono fires a shortcut on the first enabled menu item of the program that has it and shares
+    ''' the key's top-level window, which is the MDI parent for every MDI child; so the tabbed MDI
+    ''' manager keeps the shortcut items of all but the active MDI child disabled.
+    ''' </summary>
     Public Class XtraForm
         Inherits Form
+
+        Private ReadOnly _disabled As New List(Of ToolStripMenuItem)
+
+        Friend Sub EnableShortcuts(ByVal enable As Boolean)
+            If enable Then
+                _disabled.ForEach(Sub(item) item.Enabled = True)
+                _disabled.Clear()
+            Else
+                _disabled.AddRange(MenuItems(Me).Where(Function(item) item.ShortcutKeys <> Keys.None AndAlso item.Enabled))
+                _disabled.ForEach(Sub(item) item.Enabled = False)
+            End If
+        End Sub
+
+        ''' <summary>
+        ''' The menu items of the tool strips among control and its children.
+        ''' </summary>
+        Private Shared Function MenuItems(ByVal control As Control) As IEnumerable(Of ToolStripMenuItem)
+            Dim items As IEnumerable(Of ToolStripMenuItem) = If(TypeOf control Is ToolStrip, MenuItems(CType(control, ToolStrip).Items), {})
+            Return items.Concat(control.Controls.Cast(Of Control)().SelectMany(AddressOf MenuItems))
+        End Function
+
+        Private Shared Function MenuItems(ByVal items As ToolStripItemCollection) As IEnumerable(Of ToolStripMenuItem)
+            Return items.OfType(Of ToolStripMenuItem)().SelectMany(Function(item) If(item.HasDropDownItems, MenuItems(item.DropDownItems), {}).Concat({item}))
+        End Function
     End Class
 
     Public Class SimpleButton

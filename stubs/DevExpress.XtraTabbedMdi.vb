@@ -31,7 +31,7 @@ Namespace DevExpress.XtraTabbedMdi
 
     ''' <summary>
     ''' Keeps one tab per MDI child of MdiParent: choosing a tab activates its child, activating a
-    ''' child selects its tab, and a closed child's tab goes.
+    ''' child selects its tab and leaves only its shortcuts enabled, and a closed child's tab goes.
     ''' </summary>
     Public Class XtraTabbedMdiManager
         Inherits Component
@@ -85,6 +85,9 @@ Namespace DevExpress.XtraTabbedMdi
                 End If
             Next
             _tabs.Visible = _tabs.TabPages.Count > 0
+            For Each child As XtraEditors.XtraForm In _parent.MdiChildren.OfType(Of XtraEditors.XtraForm)()
+                child.EnableShortcuts(child Is _parent.ActiveMdiChild)
+            Next
             Dim active As XtraMdiTabPage = PageOf(_parent.ActiveMdiChild)
             If active IsNot Nothing AndAlso _tabs.SelectedTab IsNot active Then _tabs.SelectedTab = active
         End Sub

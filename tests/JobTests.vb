@@ -79,13 +79,19 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job06_SaveWritesTheEditedTextToTheOpenFile()
+    Public Sub Job06_CtrlSWritesTheActiveViewersTextToItsOwnFile()
         Dim window As frmSMC = MainWindow()
-        window.OpenSitemapfile(SiteFile("sitemap.xml"))
+        For Each name As String In {"sitemap.xml", "sitemap-shop.xml"}
+            window.FileList.Focus()
+            DoubleClickItem(window.FileList, FileItem(window, name))
+        Next
         Dim viewer As smEdit = CType(window.ActiveMdiChild, smEdit)
         viewer.Editor.Text = "<urlset />"
-        viewer.SaveButton.PerformClick()
-        Assert.Equal("<urlset />", File.ReadAllText(SiteFile("sitemap.xml")))
+        Dim box As RichTextBox = viewer.Editor.Controls.OfType(Of RichTextBox)().Single()
+        GetType(Control).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box,
+            New Object() {Message.Create(box.Handle, &H100, New IntPtr(Keys.S), IntPtr.Zero), Keys.Control Or Keys.S})
+        Assert.Equal("<urlset />", File.ReadAllText(SiteFile("sitemap-shop.xml")))
+        Assert.Equal("<urlset><url><loc>home</loc></url></urlset>", File.ReadAllText(SiteFile("sitemap.xml")))
     End Sub
 
     <Fact>
