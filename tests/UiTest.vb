@@ -12,6 +12,8 @@ Public MustInherit Class UiTest
     Protected ReadOnly Site As String = Path.Combine(Path.GetTempPath(), "smc" & Guid.NewGuid().ToString("N"))
 
     Protected Sub New()
+        ' Mono's Reset resets only the values already read, so the stored ones are read first.
+        Dim stored As Object = AppConfig.Settings.MRU
         AppConfig.Settings.Reset()
         Directory.CreateDirectory(Path.Combine(Site, "sub"))
         File.WriteAllText(Path.Combine(Site, "sitemap.xml"), "<urlset><url><loc>home</loc></url></urlset>")
