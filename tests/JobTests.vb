@@ -11,14 +11,22 @@ Public Class JobTests
     <Fact>
     Public Sub Job01_StartShowsTheSplashAndTheLicenceDialog_ContinueOpensTheMainWindow()
         Dim version As String = Nothing
+        Dim licenceShown, licenceShownBeforeMainWindow As Boolean
         WhileShowing(Sub() Call New AppStartup().Run(New String() {}),
                      Function(form)
                          If TypeOf form Is SplashScreen1 Then version = CType(form, SplashScreen1).Version.Text
-                         If TypeOf form Is LicenseDialog Then CType(form, LicenseDialog).ContinueButton.PerformClick()
-                         If TypeOf form Is frmSMC Then form.Close()
+                         If TypeOf form Is LicenseDialog Then
+                             licenceShown = True
+                             CType(form, LicenseDialog).ContinueButton.PerformClick()
+                         End If
+                         If TypeOf form Is frmSMC Then
+                             licenceShownBeforeMainWindow = licenceShown
+                             form.Close()
+                         End If
                          Return TypeOf form Is frmSMC
                      End Function)
         Assert.Matches("^Version \d+\.\d+\.\d+\.\d+$", version)
+        Assert.True(licenceShownBeforeMainWindow)
     End Sub
 
     <Fact>
@@ -153,16 +161,24 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job10_ExportWritesTheScannedTreeAsNestedXml()
+    Public Sub Job10_SaveXmlWritesTheTreeShowsItInTheFileTabAndRefreshesTheFileList()
         AppConfig.Settings.extensions = "aspx"
         Dim form As SiteStructureForm = NewSitemapForm()
         form.tsbSiteStructure.PerformClick()
-        Dim target As String = SiteFile("sitemap-new.xml")
-        TreeviewToXML.exportToXml(form.tvSite, target, Site)
+        WhileShowing(Sub() form.btnSave.PerformClick(),
+                     Function(dialog)
+                         Dim name As ComboBox = dialog.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(box) box.Text = "sitemap.xml")
+                         If name Is Nothing Then Return False
+                         name.Text = "sitemap-new.xml"
+                         dialog.Controls.OfType(Of Button)().First(Function(button) button.Text = "Save").PerformClick()
+                         Return True
+                     End Function)
 
         Dim saved As New Xml.XmlDocument()
-        saved.Load(target)
+        saved.Load(SiteFile("sitemap-new.xml"))
         Assert.NotNull(saved.SelectSingleNode("/a/" & Path.GetFileName(Site) & "/sub/page"))
+        Assert.Contains(vbLf & "      <page sFilename="""" />" & vbLf & "    </sub>", form.rtb.Text)
+        Assert.NotNull(FileItem(AppServices.Commands, "sitemap-new.xml"))
     End Sub
 
     <Fact>

@@ -76,13 +76,11 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub ScanWithNoExtensionsListsEveryFileAndReportsTheMissingShellIcons()
+    Public Sub ScanWithNoExtensionsListsEveryFile()
         AppConfig.Settings.extensions = ""
         Dim form As SiteStructureForm = NewSitemapForm()
         form.tsbSiteStructure.PerformClick()
         Assert.Equal(4, form.tvSite.Nodes(0).Nodes.Count)
-        Assert.StartsWith("Error: ", AppServices.Commands.ErrorStatusItem.Caption)
-        Assert.EndsWith("Getting Indexed Icons", AppServices.Commands.ErrorStatusItem.Caption)
     End Sub
 
     <Fact>

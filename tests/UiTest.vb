@@ -68,20 +68,30 @@ Public MustInherit Class UiTest
     End Sub
 
     ''' <summary>
-    ''' Runs show on a timer that hands each open form to answer until answer returns True.
+    ''' Runs show on a timer that hands each open form to answer until answer returns True. If
+    ''' that takes over ten seconds, the open forms are closed, which ends show, and the test fails
+    ''' with their names.
     ''' </summary>
     Protected Shared Sub WhileShowing(ByVal show As Action, ByVal answer As Func(Of Form, Boolean))
         Dim done As Boolean
+        Dim openForms As String = Nothing
+        Dim limit As Date = Date.Now.AddSeconds(10)
         Using timer As New Timer With {.Interval = 50}
             AddHandler timer.Tick, Sub()
-                                       For Each form As Form In Application.OpenForms.Cast(Of Form)().ToArray()
-                                           If Not done AndAlso form.Visible Then done = answer(form)
+                                       Dim forms As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
+                                       If Not done AndAlso Date.Now > limit Then
+                                           timer.Stop()
+                                           openForms = String.Join(", ", forms.Select(Function(form) form.GetType().Name))
+                                           Array.ForEach(forms, Sub(form) form.Close())
+                                       End If
+                                       For Each form As Form In forms
+                                           If Not done AndAlso openForms Is Nothing AndAlso form.Visible Then done = answer(form)
                                        Next
                                    End Sub
             timer.Start()
             show()
         End Using
-        Assert.True(done)
+        Assert.True(done, "Not answered within ten seconds; open forms: " & openForms)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
