@@ -85,9 +85,6 @@ Namespace DevExpress.XtraTabbedMdi
                 End If
             Next
             _tabs.Visible = _tabs.TabPages.Count > 0
-            For Each child As XtraEditors.XtraForm In _parent.MdiChildren.OfType(Of XtraEditors.XtraForm)()
-                child.EnableShortcuts(child Is _parent.ActiveMdiChild)
-            Next
             Dim active As XtraMdiTabPage = PageOf(_parent.ActiveMdiChild)
             If active IsNot Nothing AndAlso _tabs.SelectedTab IsNot active Then _tabs.SelectedTab = active
         End Sub
@@ -99,6 +96,9 @@ Namespace DevExpress.XtraTabbedMdi
 
         Private Sub Parent_MdiChildActivate(ByVal sender As Object, ByVal e As EventArgs) Handles _parent.MdiChildActivate
             Sync()
+            For Each child As XtraEditors.XtraForm In _parent.MdiChildren.OfType(Of XtraEditors.XtraForm)()
+                child.EnableShortcuts(child Is _parent.ActiveMdiChild)
+            Next
         End Sub
 
         Private Sub Tabs_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _tabs.SelectedIndexChanged
