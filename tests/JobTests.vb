@@ -96,8 +96,7 @@ Public Class JobTests
         Dim viewer As smEdit = CType(window.ActiveMdiChild, smEdit)
         viewer.Editor.Text = "<urlset />"
         Dim box As RichTextBox = viewer.Editor.Controls.OfType(Of RichTextBox)().Single()
-        GetType(Control).GetMethod("ProcessCmdKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box,
-            New Object() {Message.Create(box.Handle, &H100, New IntPtr(Keys.S), IntPtr.Zero), Keys.Control Or Keys.S})
+        Raise(box, "ProcessCmdKey", Message.Create(box.Handle, &H100, New IntPtr(Keys.S), IntPtr.Zero), Keys.Control Or Keys.S)
         Assert.Equal("<urlset />", File.ReadAllText(SiteFile("sitemap-shop.xml")))
         Assert.Equal("<urlset><url><loc>home</loc></url></urlset>", File.ReadAllText(SiteFile("sitemap.xml")))
     End Sub

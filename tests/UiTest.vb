@@ -57,10 +57,10 @@ Public MustInherit Class UiTest
     End Function
 
     ''' <summary>
-    ''' Calls a control's protected event method, as a user's key press or click would.
+    ''' Calls a control's protected event or key method, as a user's key press or click would.
     ''' </summary>
-    Protected Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
-        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, New Object() {e})
+    Protected Shared Sub Raise(ByVal target As Object, ByVal method As String, ByVal ParamArray args As Object())
+        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, args)
     End Sub
 
     Protected Shared Sub DoubleClickItem(ByVal list As ListView, ByVal item As ListViewItem)
