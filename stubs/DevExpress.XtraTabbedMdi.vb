@@ -92,6 +92,9 @@ Namespace DevExpress.XtraTabbedMdi
         Private Sub Child_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs)
             _tabs.TabPages.Remove(PageOf(CType(sender, Form)))
             _tabs.Visible = _tabs.TabPages.Count > 0
+            ' Under Mono, closing the active child leaves the shortcuts of the child taking its place
+            ' disabled, so the child of the tab now selected gets them back here.
+            TryCast(CType(_tabs.SelectedTab, XtraMdiTabPage)?.MdiChild, XtraEditors.XtraForm)?.EnableShortcuts(True)
         End Sub
 
         Private Sub Parent_MdiChildActivate(ByVal sender As Object, ByVal e As EventArgs) Handles _parent.MdiChildActivate
