@@ -72,6 +72,10 @@ Public Class JobTests
         DoubleClickItem(window.FileList, FileItem(window, "sitemap.xml"))
         Assert.Equal("This file is already open.", window.ErrorStatusItem.Caption)
         Assert.Single(window.MdiChildren)
+        FileItem(window, "sitemap.xml").Selected = True
+        window.OpenXmlItem.PerformClick()
+        Assert.Equal("This file is already open.", window.ErrorStatusItem.Caption)
+        Assert.Single(window.MdiChildren)
     End Sub
 
     <Fact>
@@ -87,18 +91,26 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job06_CtrlSWritesTheActiveViewersTextToItsOwnFile()
+    Public Sub Job06_CtrlSAndSaveWriteTheActiveViewersTextToItsOwnFile_AlsoAfterAnotherViewerCloses()
         Dim window As frmSMC = MainWindow()
-        For Each name As String In {"sitemap.xml", "sitemap-shop.xml"}
-            window.FileList.Focus()
-            DoubleClickItem(window.FileList, FileItem(window, name))
-        Next
-        Dim viewer As smEdit = CType(window.ActiveMdiChild, smEdit)
-        viewer.Editor.Text = "<urlset />"
+        window.FileList.Focus()
+        DoubleClickItem(window.FileList, FileItem(window, "sitemap.xml"))
+        FileItem(window, "sitemap-shop.xml").Selected = True
+        window.OpenXmlItem.PerformClick()
+        Dim viewer As frmXMLView = CType(window.ActiveMdiChild, frmXMLView)
         Dim box As RichTextBox = viewer.Editor.Controls.OfType(Of RichTextBox)().Single()
+        viewer.Editor.Text = "<urlset />"
         Raise(box, "ProcessCmdKey", Message.Create(box.Handle, &H100, New IntPtr(Keys.S), IntPtr.Zero), Keys.Control Or Keys.S)
         Assert.Equal("<urlset />", File.ReadAllText(SiteFile("sitemap-shop.xml")))
         Assert.Equal("<urlset><url><loc>home</loc></url></urlset>", File.ReadAllText(SiteFile("sitemap.xml")))
+
+        ' The other viewer is made active and closed, as its tab's close button does.
+        Dim other As Form = window.MdiChildren.Single(Function(child) child IsNot viewer)
+        other.Activate()
+        other.Close()
+        viewer.Editor.Text = "<shop />"
+        Raise(box, "ProcessCmdKey", Message.Create(box.Handle, &H100, New IntPtr(Keys.S), IntPtr.Zero), Keys.Control Or Keys.S)
+        Assert.Equal("<shop />", File.ReadAllText(SiteFile("sitemap-shop.xml")))
     End Sub
 
     <Fact>

@@ -42,37 +42,38 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub ExportNestsFoldersAndClosesEachElementItOpened()
+    Public Sub ExportNestsFoldersAndClosesEachElementItOpened_NamesAndPathsStayWellFormed()
         Dim tree As New TreeView()
-        Dim root As TreeNode = tree.Nodes.Add("site")
+        Dim root As TreeNode = tree.Nodes.Add("www.site.com")
         Dim shop As TreeNode = root.Nodes.Add("shop")
         shop.Tag = "C:\site\shop"
         shop.Nodes.Add("cart.aspx").Tag = "C:\site\shop\cart.aspx"
-        root.Nodes.Add("index.html").Tag = "C:\site\index.html"
+        root.Nodes.Add("404.html").Tag = "C:\site\404.html"
+        root.Nodes.Add("R&D.html").Tag = "C:\site\R&D.html"
         tree.Nodes.Add("ignored")
         Dim target As String = SiteFile("sitemap-new.xml")
 
         TreeviewToXML.exportToXml(tree, target, "C:\site")
-        Assert.Equal(New String() {"<a>", "", "<site sFilename="""">",
+        Assert.Equal(New String() {"<a>", "", "<www.site sFilename="""">",
                                    "<shop sFilename=""..\..\shop""><cart sFilename=""..\..\shop\cart.aspx""/></shop>",
-                                   "<index sFilename=""..\..\index.html""/></site>", "</a>"}, File.ReadAllLines(target))
+                                   "<_x0034_04 sFilename=""..\..\404.html""/><R_x0026_D sFilename=""..\..\R&amp;D.html""/></www.site>", "</a>"}, File.ReadAllLines(target))
+        Call New Xml.XmlDocument().Load(target)
     End Sub
 
     <Fact>
-    Public Sub ScanSkipsServiceFoldersAndMatchesExtensionsAsSubstrings()
+    Public Sub ScanSkipsServiceFoldersAndMatchesWholeExtensions()
         For Each skipped As String In {".svn", "Bin", "logs", "Dynamic Images", "userfiles", "_private"}
             Directory.CreateDirectory(Path.Combine(Site, "sub", skipped))
         Next
         File.WriteAllText(SiteFile("old.htm"), "")
         File.WriteAllText(SiteFile("README"), "")
-        AppConfig.Settings.extensions = "html,aspx"
+        AppConfig.Settings.extensions = "html, aspx"
         Dim form As SiteStructureForm = NewSitemapForm()
         form.tsbSiteStructure.PerformClick()
 
         Dim root As TreeNode = form.tvSite.Nodes(0)
         Assert.Equal(New String() {"page.aspx"}, root.Nodes(0).Nodes.Cast(Of TreeNode)().Select(Function(node) node.Text).ToArray())
-        Assert.Equal(New String() {"README", "index.html", "old.htm"},
-                     root.Nodes.Cast(Of TreeNode)().Skip(1).Select(Function(node) node.Text).OrderBy(Function(name) name, StringComparer.Ordinal).ToArray())
+        Assert.Equal(New String() {"index.html"}, root.Nodes.Cast(Of TreeNode)().Skip(1).Select(Function(node) node.Text).ToArray())
     End Sub
 
     <Fact>
@@ -84,7 +85,7 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub NodesStayAtTheEndsOfTheirList_TheSecondRootNodeMovesUp()
+    Public Sub NodesStayAtTheEndsOfTheirList_TheSecondRootNodeMovesUp_NothingMovesWithNoSelection()
         Dim form As SiteStructureForm = NewSitemapForm()
         Dim first As TreeNode = form.tvSite.Nodes.Add("first")
         Dim second As TreeNode = form.tvSite.Nodes.Add("second")
@@ -102,6 +103,11 @@ Public Class RuleTests
         Assert.Same(second, form.tvSite.Nodes(0))
         form.tsbDown.PerformClick()
         Assert.Same(second, form.tvSite.Nodes(1))
+
+        form.tvSite.SelectedNode = Nothing
+        form.tsbUp.PerformClick()
+        form.tsbDown.PerformClick()
+        Assert.Equal(New TreeNode() {first, second}, form.tvSite.Nodes.Cast(Of TreeNode)().ToArray())
     End Sub
 
     <Fact>
@@ -132,19 +138,37 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub MalformedFilesOpenNoTabAndShowTheErrorInTheStatusBar()
+    Public Sub FilesThatCannotOpenLeaveNoFormAndShowTheErrorInTheStatusBar()
         File.WriteAllText(SiteFile("sitemap-bad.xml"), "<urlset>")
         Dim window As frmSMC = MainWindow()
-        window.OpenSitemapfile(SiteFile("sitemap-bad.xml"))
+        WhileShowing(Sub() window.OpenSitemapButton.PerformClick(),
+                     Function(dialog)
+                         Dim name As ComboBox = dialog.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(box) box.GetType() Is GetType(ComboBox) AndAlso box.Text = "")
+                         If name Is Nothing Then Return False
+                         ' Mono's dialog takes the folder first, then the file name in it.
+                         For Each typed As String In {Site & Path.DirectorySeparatorChar, "sitemap-bad.xml"}
+                             name.Text = typed
+                             dialog.Controls.OfType(Of Button)().First(Function(button) button.Text = "Open").PerformClick()
+                         Next
+                         Return True
+                     End Function)
         Assert.StartsWith("Error: ", window.ErrorStatusItem.Caption)
         Assert.EndsWith(" open sitemap file", window.ErrorStatusItem.Caption)
+        Assert.Equal("", window.CurrentFileItem.Caption)
+        Assert.Empty(RecentFiles(window))
 
         window.FileList.RefreshView()
         FileItem(window, "sitemap-bad.xml").Selected = True
         window.OpenXmlItem.PerformClick()
         Assert.StartsWith("Error: ", window.ErrorStatusItem.Caption)
-        Assert.Null(window.ActiveMdiChild)
+        Assert.Empty(window.MdiChildren)
         Assert.Null(window.MdiTabManager.SelectedPage)
+
+        window.OpenSitemapfile(SiteFile("sitemap.xml"))
+        window.FileList.SelectedItems.Clear()
+        window.OpenXmlItem.PerformClick()
+        Assert.StartsWith("Error: ", window.ErrorStatusItem.Caption)
+        Assert.Single(window.MdiChildren)
     End Sub
 
     <Fact>

@@ -94,7 +94,7 @@ Dim bIsSGMLTag As Boolean
                             
                             Select Case mode
                                 Case FormatMode.Compact
-                                            If aintIndent(cintPromoteOneLevel + 1) Then
+                                            If UBound(aintIndent) > cintPromoteOneLevel AndAlso aintIndent(cintPromoteOneLevel + 1) Then
                                                 cstrOutput = cstrOutput & ResourceStrings.GetString(3439) & New String(vbTab, cintPromoteOneLevel) & cstrCurrTag & ResourceStrings.GetString(3439)
                                                 If cintPromoteOneLevel > 1 Then
                                                 cstrOutput = cstrOutput & New String(vbTab, cintPromoteOneLevel - 1)
@@ -127,7 +127,8 @@ Dim bIsSGMLTag As Boolean
                             cintIndex = cintIdx1
                         
                         Else
-                            Stop
+                            'no closing bracket: keep the character as text
+                            cstrOutput = cstrOutput & ccharCurr
                         End If
                         
                 Else 'inside a complex tag

@@ -93,11 +93,10 @@ Public Class SiteStructureForm
         Dim sProject As String
         Dim sMapPath As String
         Try
-            ' The tree is cleared even if the dialog is then cancelled.
-            tvSite.Nodes.Clear()
-            ' On Cancel, SelectedPath stays empty for this new dialog, which clears the root
-            ' folder box.
+            ' Cancel leaves the tree and the root folder box as they are.
             Dim lResult As DialogResult = lDiag.ShowDialog()
+            If lResult <> DialogResult.OK Then Exit Sub
+            tvSite.Nodes.Clear()
             Dim sSelPath As String = lDiag.SelectedPath
             txtRoot.Text = sSelPath
             sProject = InputBox("Enter a Unique Map name", "Enter name", "")
@@ -106,6 +105,7 @@ Public Class SiteStructureForm
             End If
 
             sMapPath = InputBox("Enter a file name", "Name file", "")
+            GetFiles(sSelPath)
             tvSite.ExpandAll()
         Catch ex As Exception
             ErrorReporter.ShowErrorInBar(ex, "load Map:")
@@ -163,11 +163,10 @@ Public Class SiteStructureForm
     Public Sub ListSubDirectories(ByVal FullPath As String, ByVal curNode As TreeNode)
         Dim f As System.IO.FileInfo
         Dim di_current As New System.IO.DirectoryInfo(FullPath)
-        ' This runs outside the Try, so a missing or unreadable folder throws to the caller's
-        ' handler rather than being reported here.
-        Dim fia As System.IO.FileInfo() = di_current.GetFiles("*.*")
         Dim newTree As TreeNode
         Try
+            ' A missing or unreadable folder is reported here, and the caller's scan goes on.
+            Dim fia As System.IO.FileInfo() = di_current.GetFiles("*.*")
             Dim diaSubs As IO.DirectoryInfo() = di_current.GetDirectories
             'Build Directory Nodes first
             For Each dSub As IO.DirectoryInfo In diaSubs
@@ -202,11 +201,9 @@ Public Class SiteStructureForm
                 ' An empty setting lists every file and also adds each file's shell icon to
                 ' ImageList1.
                 If Extensions <> "" Then
-                    ' The match is a plain substring test against the extension without its dot.
-                    ' With Extensions = "html,aspx" a .htm file also matches because "htm" occurs
-                    ' inside "html". A file with no extension passes the test too, since InStr
-                    ' with an empty search string returns 1.
-                    If InStr(Extensions, Mid(f.Extension, 2)) > 0 Then
+                    ' The extension without its dot must be a whole entry of the comma-separated
+                    ' list, so with "html,aspx" a .htm file or a file with no extension is left out.
+                    If InStr("," & Replace(Extensions, " ", "") & ",", "," & Mid(f.Extension, 2) & ",") > 0 Then
                         newTree = curNode.Nodes.Add(f.Name)
                         ' Tag holds the full path, which the double-click handler passes to
                         ' killRoot along with the root folder text.
@@ -219,7 +216,7 @@ Public Class SiteStructureForm
                     newTree.Tag = f.FullName
                     newTree.ImageIndex = 5
                     newTree.SelectedImageIndex = 5
-                    GetIndexedIcon(f.Name)
+                    GetIndexedIcon(f.FullName)
                 End If
             Next
         Catch ex As Exception
@@ -361,8 +358,8 @@ Public Class SiteStructureForm
             nodeCurrent = topnode.FirstNode
             While Not nodeCurrent Is Nothing
 
-                Dim sLine As String = "<map id=" & Chr(34) & System.IO.Path.GetFileNameWithoutExtension(nodeCurrent.Text) & Chr(34) & " name=" & Chr(34) & _
-                "" & Chr(34) & " uri=" & Chr(34) & nodeCurrent.Tag & Chr(34)
+                Dim sLine As String = "<map id=" & Chr(34) & System.Security.SecurityElement.Escape(System.IO.Path.GetFileNameWithoutExtension(nodeCurrent.Text)) & Chr(34) & " name=" & Chr(34) & _
+                "" & Chr(34) & " uri=" & Chr(34) & System.Security.SecurityElement.Escape(nodeCurrent.Tag) & Chr(34)
                 ' GetNodeCount(False) counts direct children only. Any child at all makes this an
                 ' open tag, which is closed after the recursion.
                 If (nodeCurrent.GetNodeCount(False)) = 0 Then
@@ -493,8 +490,9 @@ Public Class SiteStructureForm
     End Sub
 
     Private Sub tsbUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbUp.Click
-        ' A selected node is required here.
+        ' Nothing moves while no node is selected.
         Dim currentNode As TreeNode = tvSite.SelectedNode
+        If currentNode Is Nothing Then Exit Sub
         Dim parentNode As TreeNode = currentNode.Parent
         'Alias for the old treeview
         Dim tv As TreeView = currentNode.TreeView
@@ -525,6 +523,7 @@ Public Class SiteStructureForm
 
     Private Sub tsbDown_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDown.Click
         Dim currentNode As TreeNode = tvSite.SelectedNode
+        If currentNode Is Nothing Then Exit Sub
         Dim parentNode As TreeNode = currentNode.Parent
         'Alias for the old treeview
         Dim tv As TreeView = currentNode.TreeView

@@ -9,23 +9,26 @@ Public Class TreeviewToXML
     ''' </summary>
     Public Shared Sub exportToXml(ByVal tv As System.Windows.Forms.TreeView, ByVal filename As String, ByVal sRoot As String)
         OBJDATEI = New System.IO.StreamWriter(filename, False, System.Text.Encoding.UTF8)
-        OBJDATEI.WriteLine("<a>")
-        OBJDATEI.WriteLine("")
-        Dim root1 As System.Windows.Forms.TreeNode
-        Dim NodeEnum As System.Collections.IEnumerator = tv.Nodes.GetEnumerator()
-        'Hauptknoten < filename>
-        If (NodeEnum.MoveNext()) Then
-            root1 = NodeEnum.Current
-            ' The root keeps its raw Tag as the path; only its descendants get paths relative to
-            ' sRoot.
-            OBJDATEI.WriteLine("<" & System.IO.Path.GetFileNameWithoutExtension(root1.Text) & " sFilename=" & """" & root1.Tag & """" & ">")
-            'Unterknoten
-            Call expandNode(root1, sRoot)
-        End If
+        Try
+            OBJDATEI.WriteLine("<a>")
+            OBJDATEI.WriteLine("")
+            Dim root1 As System.Windows.Forms.TreeNode
+            Dim NodeEnum As System.Collections.IEnumerator = tv.Nodes.GetEnumerator()
+            'Hauptknoten < filename>
+            If (NodeEnum.MoveNext()) Then
+                root1 = NodeEnum.Current
+                ' The root keeps its raw Tag as the path; only its descendants get paths relative to
+                ' sRoot.
+                OBJDATEI.WriteLine("<" & System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(root1.Text)) & " sFilename=" & """" & System.Security.SecurityElement.Escape(root1.Tag) & """" & ">")
+                'Unterknoten
+                Call expandNode(root1, sRoot)
+            End If
 
 
-        OBJDATEI.WriteLine("</a>")
-        OBJDATEI.Close()
+            OBJDATEI.WriteLine("</a>")
+        Finally
+            OBJDATEI.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -39,16 +42,16 @@ Public Class TreeviewToXML
         Dim xmlNode As TreeviewToXML
         xmlNode = New TreeviewToXML
         sText = ""
-        sText = rootNode.Text
+        sText = System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(rootNode.Text))
         'allen nodes
         Do While myEnum.MoveNext
             Dim singlenode As System.Windows.Forms.TreeNode = myEnum.Current
             'wenn keine Kinder ==> abschließendes </node>
             If singlenode.GetNodeCount(True) = 0 Then
-                OBJDATEI.Write("<" & System.IO.Path.GetFileNameWithoutExtension(singlenode.Text) & " sFilename=" & """" & xmlNode.killRoot(singlenode.Tag, sRoot) & """" & "/>")
+                OBJDATEI.Write("<" & System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(singlenode.Text)) & " sFilename=" & """" & System.Security.SecurityElement.Escape(xmlNode.killRoot(singlenode.Tag, sRoot)) & """" & "/>")
             Else
                 '<node>
-                OBJDATEI.Write("<" & System.IO.Path.GetFileNameWithoutExtension(singlenode.Text) & " sFilename=" & """" & xmlNode.killRoot(singlenode.Tag, sRoot) & """" & ">")
+                OBJDATEI.Write("<" & System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(singlenode.Text)) & " sFilename=" & """" & System.Security.SecurityElement.Escape(xmlNode.killRoot(singlenode.Tag, sRoot)) & """" & ">")
             End If
 
             If singlenode.GetNodeCount(True) > 0 Then

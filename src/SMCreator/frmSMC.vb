@@ -279,7 +279,7 @@ Public Class frmSMC
             openSitemap.Filter = "Sitemap XML files (*sitemap.xml)|*.xml"
             If openSitemap.ShowDialog() = DialogResult.OK Then
                 If CheckOpenItems(openSitemap.FileName) = False Then
-                    Me.OpenSitemapfile(openSitemap.FileName, FolderTree.SelectedNode.Path)
+                    If Not Me.OpenSitemapfile(openSitemap.FileName, FolderTree.SelectedNode.Path) Then Exit Sub
                     CurrentFileItem.Caption = openSitemap.FileName
                     Me.Text = Path.GetFileName(openSitemap.FileName)
                     m_MRUItems.Add(openSitemap.FileName)
@@ -316,8 +316,8 @@ Public Class frmSMC
         End Try
     End Function
 
-    Public Sub OpenSitemapfile(sFile As String, Optional sRoot As String = "")
-        '[] Create a new Instance and load a sitemap file in it.
+    Public Function OpenSitemapfile(sFile As String, Optional sRoot As String = "") As Boolean
+        '[] Create a new Instance and load a sitemap file in it; False when it could not be opened.
         Dim nForm As New smEdit
         ErrorStatusItem.Caption = ""
         Try
@@ -334,10 +334,12 @@ Public Class frmSMC
             ' The tab title is the name of the file's folder, e.g. C:\sites\shop\sitemap.xml gives
             ' "shop".
             MdiTabManager.SelectedPage.Text = Path.GetDirectoryName(sFile).Substring(Path.GetDirectoryName(sFile).LastIndexOf("\") + 1)
+            OpenSitemapfile = True
         Catch ex As System.Exception
             doError(ex, "open sitemap file")
+            nForm.Dispose()
         End Try
-    End Sub
+    End Function
 
     Private Sub tsAddChild_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles NewSitemapItem.ItemClick
         Dim xNewSiteMap As New SiteStructureForm
@@ -397,7 +399,7 @@ Public Class frmSMC
     Private Sub FileView_ItemDblClick(sender As Object, e As FileViewCancelEventArgs) Handles FileList.ItemDblClick
         Dim fileAttr As FileAttributes = File.GetAttributes(e.Item.Path)
         Try
-            If Not fileAttr & FileAttributes.Directory = FileAttributes.Directory Then
+            If Not (fileAttr And FileAttributes.Directory) = FileAttributes.Directory Then
                 If CheckOpenItems(e.Item.Path) = False Then
                     Me.OpenSitemapfile(e.Item.Path, FolderTree.SelectedNode.Path)
                 End If
@@ -455,12 +457,11 @@ Public Class frmSMC
         Dim oFile As ListItem
         Dim newXMLViewer_frm As New frmXMLView
         ErrorStatusItem.Caption = ""
-        newXMLViewer_frm.MdiParent = Me         '[] Dock in the normal Tabbed MDI Manager
         oFile = FileList.FirstSelectedItem
         For Each openForm As XtraForm In Me.MdiChildren
             If openForm IsNot Nothing Then
                 If CurrentForm IsNot Nothing Then
-                    If oFile.Path = openForm.Text Then
+                    If oFile IsNot Nothing AndAlso oFile.Path = openForm.Text Then
                         ErrorStatusItem.Caption = "This file is already open."
                         Exit Sub
                     End If
@@ -492,6 +493,7 @@ Public Class frmSMC
                 posStringWriter.Close()
             End Using
             Me.Text = oFile.Path
+            newXMLViewer_frm.MdiParent = Me         '[] Dock in the normal Tabbed MDI Manager
             newXMLViewer_frm.Show()
             CurrentFileItem.Caption = oFile.Path
             ' Set after Show so the page being renamed is the new viewer's tab.

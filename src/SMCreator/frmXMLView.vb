@@ -37,8 +37,7 @@ Public Class frmXMLView
     End Property
 
     ''' <summary>
-    ''' Clears both main-window captions, including the bottom-bar text that Save uses as its target
-    ''' path.
+    ''' Clears both main-window captions.
     ''' </summary>
     Private Sub frmXMLView_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         AppServices.Forms.Commands.ErrorStatusItem.Caption = ""
@@ -66,11 +65,10 @@ Public Class frmXMLView
     Private Sub tsItemSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
         Dim str As String = AppServices.Forms.Commands.CurrentFileItem.Caption
         Try
-            ' Saves to whatever path the main window's bottom bar shows. OpenSiteMap sets that
-            ' caption and closing this form clears it; if neither has run, the bar's current
-            ' caption is used.
-            Editor.FileName = AppServices.Forms.Commands.CurrentFileItem.Caption
+            ' Saves to the file this view opened, whatever the bottom bar shows now.
+            Editor.FileName = DocName
             Dim result As Boolean = Editor.Save()
+            If Not result Then Throw New IOException("The file was not saved.")
         Catch ex As Exception
             ErrorReporter.ShowErrorInBar(ex, "tsItemSave_Click")
         End Try
