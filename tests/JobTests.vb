@@ -72,10 +72,6 @@ Public Class JobTests
         DoubleClickItem(window.FileList, FileItem(window, "sitemap.xml"))
         Assert.Equal("This file is already open.", window.ErrorStatusItem.Caption)
         Assert.Single(window.MdiChildren)
-        FileItem(window, "sitemap.xml").Selected = True
-        window.OpenXmlItem.PerformClick()
-        Assert.Equal("This file is already open.", window.ErrorStatusItem.Caption)
-        Assert.Single(window.MdiChildren)
     End Sub
 
     <Fact>

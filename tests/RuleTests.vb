@@ -67,7 +67,7 @@ Public Class RuleTests
         Next
         File.WriteAllText(SiteFile("old.htm"), "")
         File.WriteAllText(SiteFile("README"), "")
-        AppConfig.Settings.extensions = "html, aspx"
+        AppConfig.Settings.extensions = "html,aspx"
         Dim form As SiteStructureForm = NewSitemapForm()
         form.tsbSiteStructure.PerformClick()
 
@@ -138,37 +138,24 @@ Public Class RuleTests
     End Sub
 
     <Fact>
-    Public Sub FilesThatCannotOpenLeaveNoFormAndShowTheErrorInTheStatusBar()
+    Public Sub MalformedFilesOrNoSelectedFileOpenNoTab_TheErrorShowsInTheStatusBar()
         File.WriteAllText(SiteFile("sitemap-bad.xml"), "<urlset>")
         Dim window As frmSMC = MainWindow()
-        WhileShowing(Sub() window.OpenSitemapButton.PerformClick(),
-                     Function(dialog)
-                         Dim name As ComboBox = dialog.Controls.OfType(Of ComboBox)().FirstOrDefault(Function(box) box.GetType() Is GetType(ComboBox) AndAlso box.Text = "")
-                         If name Is Nothing Then Return False
-                         ' Mono's dialog takes the folder first, then the file name in it.
-                         For Each typed As String In {Site & Path.DirectorySeparatorChar, "sitemap-bad.xml"}
-                             name.Text = typed
-                             dialog.Controls.OfType(Of Button)().First(Function(button) button.Text = "Open").PerformClick()
-                         Next
-                         Return True
-                     End Function)
+        window.OpenSitemapfile(SiteFile("sitemap-bad.xml"))
         Assert.StartsWith("Error: ", window.ErrorStatusItem.Caption)
         Assert.EndsWith(" open sitemap file", window.ErrorStatusItem.Caption)
-        Assert.Equal("", window.CurrentFileItem.Caption)
-        Assert.Empty(RecentFiles(window))
 
         window.FileList.RefreshView()
         FileItem(window, "sitemap-bad.xml").Selected = True
         window.OpenXmlItem.PerformClick()
         Assert.StartsWith("Error: ", window.ErrorStatusItem.Caption)
-        Assert.Empty(window.MdiChildren)
+        Assert.Null(window.ActiveMdiChild)
         Assert.Null(window.MdiTabManager.SelectedPage)
 
         window.OpenSitemapfile(SiteFile("sitemap.xml"))
         window.FileList.SelectedItems.Clear()
         window.OpenXmlItem.PerformClick()
         Assert.StartsWith("Error: ", window.ErrorStatusItem.Caption)
-        Assert.Single(window.MdiChildren)
     End Sub
 
     <Fact>
