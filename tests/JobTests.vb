@@ -87,7 +87,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub Job06_CtrlSAndSaveWriteTheActiveViewersTextToItsOwnFile_AlsoAfterAnotherViewerCloses()
+    Public Sub Job06_CtrlSWritesTheActiveViewersTextToItsOwnFile_AlsoAfterAnotherViewerCloses()
         Dim window As frmSMC = MainWindow()
         window.FileList.Focus()
         DoubleClickItem(window.FileList, FileItem(window, "sitemap.xml"))
@@ -95,8 +95,9 @@ Public Class JobTests
         window.OpenXmlItem.PerformClick()
         Dim viewer As frmXMLView = CType(window.ActiveMdiChild, frmXMLView)
         Dim box As RichTextBox = viewer.Editor.Controls.OfType(Of RichTextBox)().Single()
+        Dim ctrlS As Message = Message.Create(box.Handle, &H100, New IntPtr(Keys.S), IntPtr.Zero)
         viewer.Editor.Text = "<urlset />"
-        Raise(box, "ProcessCmdKey", Message.Create(box.Handle, &H100, New IntPtr(Keys.S), IntPtr.Zero), Keys.Control Or Keys.S)
+        Raise(box, "ProcessCmdKey", ctrlS, Keys.Control Or Keys.S)
         Assert.Equal("<urlset />", File.ReadAllText(SiteFile("sitemap-shop.xml")))
         Assert.Equal("<urlset><url><loc>home</loc></url></urlset>", File.ReadAllText(SiteFile("sitemap.xml")))
 
@@ -105,7 +106,7 @@ Public Class JobTests
         other.Activate()
         other.Close()
         viewer.Editor.Text = "<shop />"
-        Raise(box, "ProcessCmdKey", Message.Create(box.Handle, &H100, New IntPtr(Keys.S), IntPtr.Zero), Keys.Control Or Keys.S)
+        Raise(box, "ProcessCmdKey", ctrlS, Keys.Control Or Keys.S)
         Assert.Equal("<shop />", File.ReadAllText(SiteFile("sitemap-shop.xml")))
     End Sub
 
