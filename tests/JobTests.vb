@@ -37,7 +37,7 @@ Public Class JobTests
         window.MainSplitter.SplitterPosition = 120
         window.Close()
 
-        AppConfig.Settings.Reload()
+        My.Settings.Reload()
         Dim again As frmSMC = AppServices.Commands
         again.Show()
         Assert.Equal(New Rectangle(30, 40, 800, 600), again.Bounds)
@@ -120,7 +120,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job08_ScanningListsSubFoldersFirstThenTheFilesOfTheChosenExtensions()
-        AppConfig.Settings.extensions = "html,xml"
+        My.Settings.extensions = "html,xml"
         Dim form As SiteStructureForm = NewSitemapForm()
         form.tsbSiteStructure.PerformClick()
 
@@ -170,7 +170,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub Job10_SaveXmlWritesTheTreeShowsItInTheFileTabAndRefreshesTheFileList()
-        AppConfig.Settings.extensions = "aspx"
+        My.Settings.extensions = "aspx"
         Dim form As SiteStructureForm = NewSitemapForm()
         form.tsbSiteStructure.PerformClick()
         WhileShowing(Sub() form.btnSave.PerformClick(),
@@ -198,10 +198,10 @@ Public Class JobTests
         prefs.MruSpin.Text = "7"
         prefs.OkButton.PerformClick()
 
-        AppConfig.Settings.Reload()
-        Assert.Equal("aspx,html", AppConfig.Settings.extensions)
-        Assert.True(AppConfig.Settings.ShowLineNumbers)
-        Assert.Equal(7, AppConfig.Settings.MaxMRU)
+        My.Settings.Reload()
+        Assert.Equal("aspx,html", My.Settings.extensions)
+        Assert.True(My.Settings.ShowLineNumbers)
+        Assert.Equal(7, My.Settings.MaxMRU)
         Dim viewer As New frmXMLView()
         viewer.Show()
         Assert.True(viewer.Editor.ShowLineNumbers)
@@ -214,7 +214,7 @@ Public Class JobTests
         window.OpenSitemapfile(SiteFile("sitemap-shop.xml"))
         window.Close()
 
-        AppConfig.Settings.Reload()
+        My.Settings.Reload()
         Dim again As frmSMC = MainWindow()
         Assert.Equal(New String() {SiteFile("sitemap-shop.xml"), SiteFile("sitemap.xml")}, RecentFiles(again))
         CType(again.RecentFilesMenu.ItemLinks(1).Item, BarEditItem).PerformClick()
@@ -248,9 +248,9 @@ Public Class JobTests
         window.ExitItem.PerformClick()
 
         Assert.True(window.IsDisposed)
-        AppConfig.Settings.Reload()
-        Assert.Equal(Site, AppConfig.Settings.LastOpenPath)
-        Assert.Equal(New String() {SiteFile("sitemap.xml")}, AppConfig.Settings.MRU.Cast(Of String)().ToArray())
+        My.Settings.Reload()
+        Assert.Equal(Site, My.Settings.LastOpenPath)
+        Assert.Equal(New String() {SiteFile("sitemap.xml")}, My.Settings.MRU.Cast(Of String)().ToArray())
     End Sub
 
     <Fact>

@@ -67,7 +67,7 @@ Public Class RuleTests
         Next
         File.WriteAllText(SiteFile("old.htm"), "")
         File.WriteAllText(SiteFile("README"), "")
-        AppConfig.Settings.extensions = "html,aspx"
+        My.Settings.extensions = "html,aspx"
         Dim form As SiteStructureForm = NewSitemapForm()
         form.tsbSiteStructure.PerformClick()
 
@@ -78,7 +78,7 @@ Public Class RuleTests
 
     <Fact>
     Public Sub ScanWithNoExtensionsListsEveryFile()
-        AppConfig.Settings.extensions = ""
+        My.Settings.extensions = ""
         Dim form As SiteStructureForm = NewSitemapForm()
         form.tsbSiteStructure.PerformClick()
         Assert.Equal(4, form.tvSite.Nodes(0).Nodes.Count)
@@ -112,7 +112,7 @@ Public Class RuleTests
 
     <Fact>
     Public Sub RecentFilesTakeEachFileOnce_AndDropTheOldestPastTheCap()
-        AppConfig.Settings.MaxMRU = 3
+        My.Settings.MaxMRU = 3
         File.WriteAllText(SiteFile("sitemap-d.xml"), "<urlset />")
         Dim window As frmSMC = MainWindow()
         For Each name As String In {"sitemap.xml", "sitemap-shop.xml", "sitemap.xml"}
@@ -165,13 +165,13 @@ Public Class RuleTests
         prefs.ExtensionsBox.Text = "aspx"
         Raise(prefs, "OnKeyDown", New KeyEventArgs(Keys.Escape))
         Assert.True(prefs.IsDisposed)
-        AppConfig.Settings.Reload()
-        Assert.Equal("", AppConfig.Settings.extensions)
+        My.Settings.Reload()
+        Assert.Equal("", My.Settings.extensions)
 
         Dim again As New frmPreferences()
         again.Show()
         again.MruSpin.Text = "50"
         again.OkButton.PerformClick()
-        Assert.Equal(20, AppConfig.Settings.MaxMRU)
+        Assert.Equal(20, My.Settings.MaxMRU)
     End Sub
 End Class

@@ -13,8 +13,8 @@ Public MustInherit Class UiTest
 
     Protected Sub New()
         ' Mono's Reset resets only the values already read, so the stored ones are read first.
-        Dim stored As Object = AppConfig.Settings.MRU
-        AppConfig.Settings.Reset()
+        Dim stored As Object = My.Settings.MRU
+        My.Settings.Reset()
         Directory.CreateDirectory(Path.Combine(Site, "sub"))
         File.WriteAllText(Path.Combine(Site, "sitemap.xml"), "<urlset><url><loc>home</loc></url></urlset>")
         File.WriteAllText(Path.Combine(Site, "sitemap-shop.xml"), "<urlset><url><loc>shop</loc></url></urlset>")

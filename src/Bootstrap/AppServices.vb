@@ -2,8 +2,8 @@ Imports SMCreator
 
 Namespace Bootstrap
     ''' <summary>
-    ''' The names the program's files reach its shared parts by: the one main window, its splash
-    ''' screen and its settings store.
+    ''' The names the program's files reach its shared parts by: the one main window and its splash
+    ''' screen.
     ''' </summary>
     Friend Module AppServices
         Friend ReadOnly Property Commands() As frmSMC
@@ -33,14 +33,6 @@ Namespace Bootstrap
                 End Get
             End Property
         End Class
-    End Module
-
-    Friend Module AppConfig
-        Friend ReadOnly Property Settings() As My.MySettings
-            Get
-                Return My.Settings
-            End Get
-        End Property
     End Module
 
     Friend Module ErrorReporter

@@ -19,7 +19,7 @@ Public Class MRUItemManager
         Me._manager = manager
         Me._items = New List(Of BarEditItem)()
         ' The cap is read once here. Later changes to the setting do not apply to this instance.
-        Me._count = AppConfig.Settings.MaxMRU
+        Me._count = My.Settings.MaxMRU
         Me._checkEdit = New RepositoryItemCheckEdit()
         Me._checkEdit.Caption = ""
         Me._checkEdit.GlyphAlignment = DevExpress.Utils.HorzAlignment.Far
@@ -69,7 +69,7 @@ Public Class MRUItemManager
 
     Public Sub LoadMRU()
         Dim TMRU As System.Collections.Specialized.StringCollection
-        TMRU = AppConfig.Settings.MRU
+        TMRU = My.Settings.MRU
 
         Try
             ' The list is stored newest first, so it is added oldest first.
@@ -85,7 +85,7 @@ Public Class MRUItemManager
 
 
     Public Sub SaveMRU()
-        Dim ResultingMRU As System.Collections.Specialized.StringCollection = AppConfig.Settings.MRU
+        Dim ResultingMRU As System.Collections.Specialized.StringCollection = My.Settings.MRU
         Try
             ' Writes into the settings collection itself, in list order with the most recent entry
             ' first.
@@ -93,8 +93,8 @@ Public Class MRUItemManager
             For Each m_item As BarEditItem In Me._items
                 ResultingMRU.Add(m_item.Caption)
             Next
-            AppConfig.Settings.MRU = ResultingMRU
-            AppConfig.Settings.Save()
+            My.Settings.MRU = ResultingMRU
+            My.Settings.Save()
         Catch ex As Exception
             AppServices.ServiceLocator.Commands.doError(ex, "Error Saving MRU for items.")
         End Try

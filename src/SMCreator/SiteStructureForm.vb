@@ -68,7 +68,7 @@ Public Class SiteStructureForm
         Try
             'Setup language definitions
             LoadProperties()
-            rtb.ShowLineNumbers = AppConfig.Settings.ShowLineNumbers
+            rtb.ShowLineNumbers = My.Settings.ShowLineNumbers
         Catch ex As Exception
             ErrorReporter.ShowErrorInBar(ex, "Loading Form")
         End Try
@@ -197,7 +197,7 @@ Public Class SiteStructureForm
             Next
 
             For Each f In fia
-                Dim Extensions As String = AppConfig.Settings.extensions
+                Dim Extensions As String = My.Settings.extensions
                 ' An empty setting lists every file and also adds each file's shell icon to
                 ' ImageList1.
                 If Extensions <> "" Then

@@ -7,18 +7,18 @@ Public Class frmPreferences
     End Sub
 
     Private Sub SavePreferences()
-        Bootstrap.AppConfig.Settings.extensions = ExtensionsBox.Text
-        Bootstrap.AppConfig.Settings.ShowLineNumbers = LineNumbersCheck.Checked
+        My.Settings.extensions = ExtensionsBox.Text
+        My.Settings.ShowLineNumbers = LineNumbersCheck.Checked
         ' The spin editor's n0 mask and MaxValue of 20 keep this a whole number no higher than 20.
-        Bootstrap.AppConfig.Settings.MaxMRU = CInt(MruSpin.Text)
-        Bootstrap.AppConfig.Settings.Save()
+        My.Settings.MaxMRU = CInt(MruSpin.Text)
+        My.Settings.Save()
     End Sub
 
     Private Sub LoadPreferences()
 
-        ExtensionsBox.Text = Bootstrap.AppConfig.Settings.extensions
-        LineNumbersCheck.Checked = Bootstrap.AppConfig.Settings.ShowLineNumbers
-        MruSpin.Text = CStr(Bootstrap.AppConfig.Settings.MaxMRU)
+        ExtensionsBox.Text = My.Settings.extensions
+        LineNumbersCheck.Checked = My.Settings.ShowLineNumbers
+        MruSpin.Text = CStr(My.Settings.MaxMRU)
     End Sub
 
     Private Sub frmPreferences_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

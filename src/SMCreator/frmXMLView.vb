@@ -44,7 +44,7 @@ Public Class frmXMLView
         AppServices.Forms.Commands.CurrentFileItem.Caption = ""
     End Sub
     Private Sub frmXMLView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-        Editor.ShowLineNumbers = AppConfig.Settings.ShowLineNumbers
+        Editor.ShowLineNumbers = My.Settings.ShowLineNumbers
     End Sub
     Private Sub LanguageChange()
         Dim selectedLanguage As Syncfusion.Windows.Forms.Edit.Interfaces.IConfigLanguage = Editor.Configurator.GetLanguage("CSharp")
