@@ -38,7 +38,7 @@ Public Class JobTests
         window.Close()
 
         My.Settings.Reload()
-        Dim again As frmSMC = AppServices.Commands
+        Dim again As frmSMC = My.Forms.frmSMC
         again.Show()
         Assert.Equal(New Rectangle(30, 40, 800, 600), again.Bounds)
         Assert.Equal(250, again.TreePanel.Width)
@@ -186,7 +186,7 @@ Public Class JobTests
         saved.Load(SiteFile("sitemap-new.xml"))
         Assert.NotNull(saved.SelectSingleNode("/a/" & Path.GetFileName(Site) & "/sub/page"))
         Assert.Contains(vbLf & "      <page sFilename="""" />" & vbLf & "    </sub>", form.rtb.Text)
-        Assert.NotNull(FileItem(AppServices.Commands, "sitemap-new.xml"))
+        Assert.NotNull(FileItem(My.Forms.frmSMC, "sitemap-new.xml"))
     End Sub
 
     <Fact>

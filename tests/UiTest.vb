@@ -30,7 +30,7 @@ Public MustInherit Class UiTest
     ''' The main window, shown as the program shows it, with the site's folder selected.
     ''' </summary>
     Protected Function MainWindow() As frmSMC
-        Dim window As frmSMC = AppServices.Commands
+        Dim window As frmSMC = My.Forms.frmSMC
         window.Show()
         window.FolderTree.SelectNode(Site, Nothing, True)
         Application.DoEvents()

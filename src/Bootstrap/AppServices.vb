@@ -1,46 +1,10 @@
-Imports SMCreator
-
 Namespace Bootstrap
-    ''' <summary>
-    ''' The names the program's files reach its shared parts by: the one main window and its splash
-    ''' screen.
-    ''' </summary>
-    Friend Module AppServices
-        Friend ReadOnly Property Commands() As frmSMC
-            Get
-                Return My.Forms.frmSMC
-            End Get
-        End Property
-
-        Friend ReadOnly Property frmSplash() As SplashScreen1
-            Get
-                Return My.Forms.SplashScreen1
-            End Get
-        End Property
-
-        Friend NotInheritable Class Forms
-            Friend Shared ReadOnly Property Commands() As frmSMC
-                Get
-                    Return AppServices.Commands
-                End Get
-            End Property
-        End Class
-
-        Friend NotInheritable Class ServiceLocator
-            Friend Shared ReadOnly Property Commands() As frmSMC
-                Get
-                    Return AppServices.Commands
-                End Get
-            End Property
-        End Class
-    End Module
-
     Friend Module ErrorReporter
         ''' <summary>
         ''' Shows the error in the main window's status bar.
         ''' </summary>
         Friend Sub ShowErrorInBar(ByVal ex As Exception, ByVal context As String)
-            Commands.doError(ex, context)
+            My.Forms.frmSMC.doError(ex, context)
         End Sub
     End Module
 

@@ -99,10 +99,10 @@ Namespace Bootstrap
         End Sub
 
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = Commands
+            Me.MainForm = My.Forms.frmSMC
         End Sub
         Protected Overrides Sub OnCreateSplashScreen()
-            Me.SplashScreen = frmSplash
+            Me.SplashScreen = My.Forms.SplashScreen1
         End Sub
     End Class
     Public Class AssemblyInfoAttribute

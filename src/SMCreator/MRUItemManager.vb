@@ -2,7 +2,6 @@ Option Strict On
 Imports DevExpress.XtraEditors.Repository
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraBars
-Imports Bootstrap
 
 Namespace SMCreator
 Public Class MRUItemManager
@@ -57,11 +56,11 @@ Public Class MRUItemManager
         Try
             Touch(TryCast(e.Item, BarEditItem))
             ' The caption is the file path. The file is opened only if it is not already open.
-            If Not AppServices.ServiceLocator.Commands.CheckOpenItems(e.Item.Caption) Then
-                AppServices.ServiceLocator.Commands.OpenSitemapfile(e.Item.Caption, "")
+            If Not My.Forms.frmSMC.CheckOpenItems(e.Item.Caption) Then
+                My.Forms.frmSMC.OpenSitemapfile(e.Item.Caption, "")
             End If
         Catch ex As Exception
-            AppServices.ServiceLocator.Commands.doError(ex, "Error on item click event, unable to set MRU item check style.")
+            My.Forms.frmSMC.doError(ex, "Error on item click event, unable to set MRU item check style.")
         End Try
 
 
@@ -79,7 +78,7 @@ Public Class MRUItemManager
                 End If
             Next
         Catch ex As Exception
-            AppServices.ServiceLocator.Commands.doError(ex, "Error loading MRU for items.")
+            My.Forms.frmSMC.doError(ex, "Error loading MRU for items.")
         End Try
     End Sub
 
@@ -96,7 +95,7 @@ Public Class MRUItemManager
             My.Settings.MRU = ResultingMRU
             My.Settings.Save()
         Catch ex As Exception
-            AppServices.ServiceLocator.Commands.doError(ex, "Error Saving MRU for items.")
+            My.Forms.frmSMC.doError(ex, "Error Saving MRU for items.")
         End Try
     End Sub
     ''' <summary>
@@ -119,7 +118,7 @@ Public Class MRUItemManager
             Me.UpdateList()
 
         Catch ex As Exception
-            AppServices.ServiceLocator.Commands.doError(ex, "Error saving settings to file")
+            My.Forms.frmSMC.doError(ex, "Error saving settings to file")
         End Try
     End Sub
 

@@ -62,8 +62,8 @@ Public Class SiteStructureForm
     End Sub
 
     Private Sub sm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The form opens as an MDI child of the Commands form.
-        Me.MdiParent = AppServices.Forms.Commands
+        ' The form opens as an MDI child of the main form.
+        Me.MdiParent = My.Forms.frmSMC
         tvSite.ContextMenuStrip = cms1
         Try
             'Setup language definitions
@@ -324,7 +324,7 @@ Public Class SiteStructureForm
                 LoadXmlText(sDiag.FileName)
             End If
             ' This refresh also runs when the dialog is cancelled.
-            AppServices.Forms.Commands.FileList.RefreshView()
+            My.Forms.frmSMC.FileList.RefreshView()
         Catch ex As Exception
             ErrorReporter.ShowErrorInBar(ex, "Saving Sitemap")
         End Try
@@ -552,7 +552,7 @@ Public Class SiteStructureForm
     ''' Leaving the form clears the project caption in the status bar.
     ''' </summary>
     Private Sub sm_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Leave
-        AppServices.Forms.Commands.CurrentFileItem.Caption = ""
+        My.Forms.frmSMC.CurrentFileItem.Caption = ""
     End Sub
 End Class
 End Namespace

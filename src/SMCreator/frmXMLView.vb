@@ -40,8 +40,8 @@ Public Class frmXMLView
     ''' Clears both main-window captions.
     ''' </summary>
     Private Sub frmXMLView_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        AppServices.Forms.Commands.ErrorStatusItem.Caption = ""
-        AppServices.Forms.Commands.CurrentFileItem.Caption = ""
+        My.Forms.frmSMC.ErrorStatusItem.Caption = ""
+        My.Forms.frmSMC.CurrentFileItem.Caption = ""
     End Sub
     Private Sub frmXMLView_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Editor.ShowLineNumbers = My.Settings.ShowLineNumbers
@@ -60,10 +60,10 @@ Public Class frmXMLView
     Sub OpenSiteMap(File As String)
         OpenXMLFile(File)
         _SiteMap = File
-        AppServices.Forms.Commands.CurrentFileItem.Caption = _SiteMap
+        My.Forms.frmSMC.CurrentFileItem.Caption = _SiteMap
     End Sub
     Private Sub tsItemSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
-        Dim str As String = AppServices.Forms.Commands.CurrentFileItem.Caption
+        Dim str As String = My.Forms.frmSMC.CurrentFileItem.Caption
         Try
             ' Saves to the file this view opened, whatever the bottom bar shows now.
             Editor.FileName = DocName
@@ -108,7 +108,7 @@ Public Class frmXMLView
             ' the same path.
             tsItemSave_Click(sender, System.EventArgs.Empty)
         Catch ex As Exception
-            AppServices.Forms.Commands.doError(ex, "frmXMLView.bbiSave_ItemClick")
+            My.Forms.frmSMC.doError(ex, "frmXMLView.bbiSave_ItemClick")
         End Try
     End Sub
 
