@@ -16,7 +16,7 @@ Public Class frmSMC
             If ActiveMdiChild Is Nothing Then Return Nothing
             ' Returns the active MDI child only when it is a frmXMLView, otherwise Nothing, so
             ' callers must check for Nothing.
-            Return CType(IIf(TypeOf ActiveMdiChild Is frmXMLView, ActiveMdiChild, Nothing), frmXMLView)
+            Return TryCast(ActiveMdiChild, frmXMLView)
         End Get
     End Property
 #End Region
@@ -43,7 +43,7 @@ Public Class frmSMC
     Public ReadOnly Property CurrentForm() As smEdit
         Get
             If Me.ActiveMdiChild Is Nothing Then Return Nothing
-            Return CType(IIf(TypeOf Me.ActiveMdiChild Is smEdit, Me.ActiveMdiChild, Nothing), smEdit)
+            Return TryCast(Me.ActiveMdiChild, smEdit)
         End Get
     End Property
 
@@ -161,7 +161,7 @@ Public Class frmSMC
         ' One Try covers every step. A failure, such as a stored path that cannot be selected,
         ' leaves the remaining designer sizes in place.
         Try
-            Dim blChecked As Boolean = FolderTree.SelectNode(My.Settings.LastOpenPath, Nothing, True)
+            FolderTree.SelectNode(My.Settings.LastOpenPath, Nothing, True)
             Me.Width = My.Settings.width
             Me.Height = My.Settings.height
             ' Mono places a CenterScreen form after Load, which would move it from the stored place.
@@ -192,10 +192,8 @@ Public Class frmSMC
     ''' height floor is stricter than the designer MinimumSize height of 468.
     ''' </summary>
     Private Sub frmSMC_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ResizeEnd
-        Dim nWidth As Integer = Me.Height
-        If nWidth < 537 Then Me.Height = 537
-        nWidth = Me.Width
-        If nWidth < 409 Then Me.Width = 409
+        If Me.Height < 537 Then Me.Height = 537
+        If Me.Width < 409 Then Me.Width = 409
     End Sub
 
 #End Region
@@ -233,14 +231,13 @@ Public Class frmSMC
 
 #Region "File View Routines"
 
-    Private Sub FolderView1_DoubleClick(sender As Object, e As EventArgs) Handles FolderTree.DoubleClick
+    Private Sub FolderTree_DoubleClick(sender As Object, e As EventArgs) Handles FolderTree.DoubleClick
         Try
             ' Acts only when the active child is a SiteStructureForm and the selected node is a
             ' folder. It then copies that folder path into the form's root box.
             If sEditor_frm IsNot Nothing Then
-                Dim fv As SkySoftware.FolderViewControl.FolderView = FolderTree
-                If fv.SelectedNode.IsFolder Then
-                    If fv.SelectedNode.Path.Substring(0, 1) <> "" Then
+                If FolderTree.SelectedNode.IsFolder Then
+                    If FolderTree.SelectedNode.Path.Substring(0, 1) <> "" Then
                         sEditor_frm.txtRoot.Text = FolderTree.SelectedNode.Path
                     End If
                 End If
@@ -260,7 +257,7 @@ Public Class frmSMC
         End Try
     End Sub
 
-    Private Sub FolderView1_FolderViewDragDrop(sender As Object, e As SkySoftware.FolderViewControl.FolderViewDragDropEventArgs) Handles FolderTree.FolderViewDragDrop
+    Private Sub FolderTree_FolderViewDragDrop(sender As Object, e As SkySoftware.FolderViewControl.FolderViewDragDropEventArgs) Handles FolderTree.FolderViewDragDrop
         Dim n As New TreeNode
         Try
             n.Name = SiteTree.SelectedNode.Name
@@ -269,7 +266,7 @@ Public Class frmSMC
         End Try
     End Sub
 
-    Private Sub tsbAddRoot_ItemClick_1(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles OpenSitemapButton.ItemClick
+    Private Sub OpenSitemapButton_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles OpenSitemapButton.ItemClick
         Dim openSitemap As New OpenFileDialog
         ' Both captions are cleared first so an earlier error or file name does not stay on the
         ' status bar for this open.
@@ -341,7 +338,7 @@ Public Class frmSMC
         End Try
     End Function
 
-    Private Sub tsAddChild_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles NewSitemapItem.ItemClick
+    Private Sub NewSitemapItem_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles NewSitemapItem.ItemClick
         Dim xNewSiteMap As New SiteStructureForm
         Try
             xNewSiteMap.MdiParent = Me            '[] Dock in the normal Tabbed MDI Manager
@@ -364,7 +361,7 @@ Public Class frmSMC
         Get
             If ActiveMdiChild Is Nothing Then Return Nothing
             ' Same rule as sXMLViewer_frm, for SiteStructureForm.
-            Return CType(IIf(TypeOf ActiveMdiChild Is SiteStructureForm, ActiveMdiChild, Nothing), SiteStructureForm)
+            Return TryCast(ActiveMdiChild, SiteStructureForm)
         End Get
     End Property
 
@@ -420,11 +417,11 @@ Public Class frmSMC
         'Verify they want to open the file.
         If XtraMessageBox.Show("Do you want to open the file?", "Open", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
             Try
-                Dim pronotepad As New Process
-                pronotepad.StartInfo.FileName = sFile
-                pronotepad.StartInfo.Verb = "open"
-                pronotepad.StartInfo.WindowStyle = ProcessWindowStyle.Normal
-                Dim bkg As Boolean = pronotepad.Start()
+                Dim fileProcess As New Process
+                fileProcess.StartInfo.FileName = sFile
+                fileProcess.StartInfo.Verb = "open"
+                fileProcess.StartInfo.WindowStyle = ProcessWindowStyle.Normal
+                fileProcess.Start()
             Catch exp As Exception
                 XtraMessageBox.Show(Me, "Unable to open Help file", Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
@@ -452,7 +449,7 @@ Public Class frmSMC
         helpProcess.Start()
     End Sub
 
-    Private Sub mXML_ItemClick(sender As System.Object, e As System.EventArgs) Handles OpenXmlItem.Click
+    Private Sub OpenXmlItem_Click(sender As System.Object, e As System.EventArgs) Handles OpenXmlItem.Click
         Dim xDoc As XmlDocument
         Dim oFile As ListItem
         Dim newXMLViewer_frm As New frmXMLView
@@ -519,7 +516,7 @@ Public Class frmSMC
         End If
     End Sub
 
-    Private Sub BarLinkContainerItem2_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub RecentFilesMenu_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs)
         ' The item's Name is opened as a file path, so items routed here must carry the full path
         ' in Name.
         OpenSitemapfile(e.Item.Name)
@@ -529,12 +526,12 @@ Public Class frmSMC
 
     Private Sub bbiPreferences_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles PreferencesItem.ItemClick
         Dim o As New frmPreferences
-        Dim r As System.Windows.Forms.DialogResult = o.ShowDialog()
+        o.ShowDialog()
     End Sub
 
-    Private Sub BarButtonItem5_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles AboutItem.ItemClick
+    Private Sub AboutItem_ItemClick(sender As System.Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles AboutItem.ItemClick
         Dim o As New AboutBox1
-        Dim r As System.Windows.Forms.DialogResult = o.ShowDialog()
+        o.ShowDialog()
     End Sub
 
 End Class
