@@ -39,7 +39,7 @@ Public Class SiteStructureForm
         <MarshalAs(UnmanagedType.ByValTStr, SizeConst:=80)> Public TypeName As String
     End Structure
 
-    Private n As Object = 0
+    Private iconCount As Integer = 0
     Private ic As System.Windows.Forms.TreeNode
     Public blNew As Boolean
     Public Cancel As Boolean
@@ -88,7 +88,7 @@ Public Class SiteStructureForm
             ErrorReporter.ShowErrorInBar(ex, "Trying to set XML config")
         End Try
     End Sub
-    Private Sub btnLoadMap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSetRoot.Click
+    Private Sub BtnSetRoot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSetRoot.Click
         Dim lDiag As New FolderBrowserDialog
         Dim sProject As String
         Dim sMapPath As String
@@ -152,7 +152,7 @@ Public Class SiteStructureForm
                 Dim Sitemap As TreeNode = tvSite.Nodes.Add(dir.Name)
                 ListSubDirectories(curdir, Sitemap)
             Else
-                Dim lResult As MsgBoxResult = MsgBox("Choose a project directory!", MsgBoxStyle.Information, "Setup Problem")
+                MsgBox("Choose a project directory!", MsgBoxStyle.Information, "Setup Problem")
             End If
         Catch ex As Exception
             ErrorReporter.ShowErrorInBar(ex, "Getting Files")
@@ -225,7 +225,7 @@ Public Class SiteStructureForm
 
     End Sub
 
-    Private Sub BtnGet2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSiteStructure.Click
+    Private Sub tsbSiteStructure_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbSiteStructure.Click
         Try
             Dim curdir As String = txtRoot.Text
             tvSite.Nodes.Clear()
@@ -237,7 +237,7 @@ Public Class SiteStructureForm
                 ListSubDirectories(curdir, Sitemap)
                 tvSite.ExpandAll()
             Else
-                Dim lResult As MsgBoxResult = MsgBox("Choose a project directory!", MsgBoxStyle.Information, "Setup Problem")
+                MsgBox("Choose a project directory!", MsgBoxStyle.Information, "Setup Problem")
             End If
         Catch ex As Exception
             ErrorReporter.ShowErrorInBar(ex, "Getting Files")
@@ -262,7 +262,7 @@ Public Class SiteStructureForm
     End Sub
 
     Public Function GetIcon(ByVal sFilename As String) As Integer
-        Dim bbvv As Integer
+        Dim iconIndex As Integer
         Dim myinfo As New ShellFileInfo
         Try
             ' As a side effect, this switches the tree to OldImageList1.
@@ -271,16 +271,16 @@ Public Class SiteStructureForm
             myinfo.TypeName = New String(Chr(0), 80)
 
             lResult = SHGetFileInfo(sFilename, 0, myinfo, Marshal.SizeOf(myinfo), SHGFI_ICON Or SHGFI_SMALLICON)
-            icnIcon = Icon.FromHandle(CType(myinfo.IconHandle, IntPtr))
+            icnIcon = Icon.FromHandle(myinfo.IconHandle)
             OldImageList1.Images.Add(icnIcon)
             ' Returns the counter value before the increment: 0 on the first call, then 1. If
             ' anything above throws, the result is 0.
-            bbvv = CInt(n)
-            n = n + 1
+            iconIndex = iconCount
+            iconCount = iconCount + 1
         Catch ex As Exception
             ErrorReporter.ShowErrorInBar(ex, "Getting Icon")
         End Try
-        Return bbvv
+        Return iconIndex
 
     End Function
     Private Sub LoadXmlText(ByVal sFileName As String)
@@ -313,7 +313,6 @@ Public Class SiteStructureForm
 
     Private Sub SaveXMLFile()
         Dim sDiag As SaveFileDialog
-        Dim xOps As New TreeviewToXML
         sDiag = New SaveFileDialog
         sDiag.Filter = "XML Files (*.xml)|*.xml|All Files (*.*)|*.*"
         ' With an empty root folder, the suggested name is just "\sitemap.xml".
@@ -384,7 +383,6 @@ Public Class SiteStructureForm
         Dim sDisplayName As String
         Dim sFileName As String
         Dim parentNode As TreeNode
-        Dim xOps As New TreeviewToXML
         sDisplayName = InputBox("Enter Display name", "Enter name", "")
         ' Cancel also returns an empty string, so it aborts before any change. An empty file name
         ' is still accepted and stored as Tag.
@@ -521,7 +519,7 @@ Public Class SiteStructureForm
         tvSite.SelectedNode = currentNode
     End Sub
 
-    Private Sub tsbDown_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDown.Click
+    Private Sub tsbDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbDown.Click
         Dim currentNode As TreeNode = tvSite.SelectedNode
         If currentNode Is Nothing Then Exit Sub
         Dim parentNode As TreeNode = currentNode.Parent
