@@ -74,7 +74,7 @@ Public Class MRUItemManager
             ' The list is stored newest first, so it is added oldest first.
             For i As Integer = TMRU.Count - 1 To 0 Step -1
                 If TMRU.Item(i) <> "" Then
-                    Me.Add(CType(TMRU.Item(i), Object))
+                    Me.Add(TMRU.Item(i))
                 End If
             Next
         Catch ex As Exception
@@ -106,7 +106,7 @@ Public Class MRUItemManager
     Protected Sub Touch(ByVal item As BarEditItem)
         Try
 
-            Dim removed As Boolean = Me._items.Remove(item)
+            Me._items.Remove(item)
             Me._items.Insert(0, item)
             Dim to_remove As Integer = Me._items.Count - 1
             While Me._items.Count > Me._count AndAlso to_remove >= 0
@@ -124,7 +124,7 @@ Public Class MRUItemManager
 
     Public Sub UpdateList()
         ' Links are rebuilt from scratch so the menu order always matches _items.
-        TryCast(Me._container, BarCustomContainerItem).ItemLinks.Clear()
+        Me._container.ItemLinks.Clear()
         For i As Integer = 0 To Me._items.Count - 1
             Me._container.AddItem(Me._items(i))
         Next i

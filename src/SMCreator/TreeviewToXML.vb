@@ -39,19 +39,18 @@ Public Class TreeviewToXML
         Dim myEnum As System.Collections.IEnumerator
         myEnum = rootNode.Nodes.GetEnumerator
         Dim sText As String
-        Dim xmlNode As TreeviewToXML
-        xmlNode = New TreeviewToXML
-        sText = ""
+        Dim converter As TreeviewToXML
+        converter = New TreeviewToXML
         sText = System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(rootNode.Text))
         'allen nodes
         Do While myEnum.MoveNext
             Dim singlenode As System.Windows.Forms.TreeNode = myEnum.Current
             'wenn keine Kinder ==> abschließendes </node>
             If singlenode.GetNodeCount(True) = 0 Then
-                OBJDATEI.Write("<" & System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(singlenode.Text)) & " sFilename=" & """" & System.Security.SecurityElement.Escape(xmlNode.killRoot(singlenode.Tag, sRoot)) & """" & "/>")
+                OBJDATEI.Write("<" & System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(singlenode.Text)) & " sFilename=" & """" & System.Security.SecurityElement.Escape(converter.killRoot(singlenode.Tag, sRoot)) & """" & "/>")
             Else
                 '<node>
-                OBJDATEI.Write("<" & System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(singlenode.Text)) & " sFilename=" & """" & System.Security.SecurityElement.Escape(xmlNode.killRoot(singlenode.Tag, sRoot)) & """" & ">")
+                OBJDATEI.Write("<" & System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(singlenode.Text)) & " sFilename=" & """" & System.Security.SecurityElement.Escape(converter.killRoot(singlenode.Tag, sRoot)) & """" & ">")
             End If
 
             If singlenode.GetNodeCount(True) > 0 Then

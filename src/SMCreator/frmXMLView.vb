@@ -4,7 +4,7 @@ Imports Bootstrap
 Namespace SMCreator
 Public Class frmXMLView
     Dim _SiteMap As String = ""
-    Dim fileEXE As String = Application.StartupPath & "\Files\frmXMLView.enc"
+    Dim configFile As String = Application.StartupPath & "\Files\frmXMLView.enc"
     Dim _DocName As String
     Dim _DocTitle As String
 
@@ -12,7 +12,7 @@ Public Class frmXMLView
         InitializeComponent()
         ' Must follow InitializeComponent, which creates Editor. The configuration is read from
         ' the Files folder under the startup path.
-        Editor.Configurator.Open(fileEXE)
+        Editor.Configurator.Open(configFile)
         Editor.ApplyConfiguration("Language")
     End Sub
 
@@ -63,7 +63,6 @@ Public Class frmXMLView
         My.Forms.frmSMC.CurrentFileItem.Caption = _SiteMap
     End Sub
     Private Sub tsItemSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
-        Dim str As String = My.Forms.frmSMC.CurrentFileItem.Caption
         Try
             ' Saves to the file this view opened, whatever the bottom bar shows now.
             Editor.FileName = DocName
@@ -97,7 +96,7 @@ Public Class frmXMLView
         ' Overwrites any title set through DocName or DocTitle.
         Me.Text = strFilename
     End Sub
-    Private Sub rtb_ContextChoiceOpen(ByVal data As Syncfusion.Windows.Forms.Edit.Interfaces.IContextChoiceController) Handles Editor.ContextChoiceOpen
+    Private Sub Editor_ContextChoiceOpen(ByVal data As Syncfusion.Windows.Forms.Edit.Interfaces.IContextChoiceController) Handles Editor.ContextChoiceOpen
         data.Items.Add("Save")
     End Sub
 #Region "Menu"

@@ -9,14 +9,14 @@ Namespace SMCreator
 Public Class smNode
     Private mRoles As String = ""
     Private mTitle As String = ""
-    Private mDescription As String = 0
-    Private mURL As String = 0
+    Private mDescription As String = ""
+    Private mURL As String = ""
     ''' <summary>
     ''' All four fields are assigned here, so the field initializers never survive construction.
     ''' Values are stored as given, Nothing included.
     ''' </summary>
-    Public Sub New(ByVal node_rolls As String, ByVal node_title As String, ByVal node_description As String, ByVal node_url As String)
-        Roles = node_rolls
+    Public Sub New(ByVal node_roles As String, ByVal node_title As String, ByVal node_description As String, ByVal node_url As String)
+        Roles = node_roles
         Title = node_title
         Description = node_description
         URL = node_url
