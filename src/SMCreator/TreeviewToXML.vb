@@ -19,7 +19,7 @@ Public Class TreeviewToXML
                 root1 = NodeEnum.Current
                 ' The root keeps its raw Tag as the path; only its descendants get paths relative to
                 ' sRoot.
-                OBJDATEI.WriteLine("<" & System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(root1.Text)) & " sFilename=" & """" & System.Security.SecurityElement.Escape(root1.Tag) & """" & ">")
+                OBJDATEI.WriteLine("<" & ElementName(root1) & " sFilename=" & """" & System.Security.SecurityElement.Escape(root1.Tag) & """" & ">")
                 'Unterknoten
                 Call expandNode(root1, sRoot)
             End If
@@ -41,16 +41,16 @@ Public Class TreeviewToXML
         Dim sText As String
         Dim converter As TreeviewToXML
         converter = New TreeviewToXML
-        sText = System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(rootNode.Text))
+        sText = ElementName(rootNode)
         'allen nodes
         Do While myEnum.MoveNext
             Dim singlenode As System.Windows.Forms.TreeNode = myEnum.Current
             'wenn keine Kinder ==> abschließendes </node>
             If singlenode.GetNodeCount(True) = 0 Then
-                OBJDATEI.Write("<" & System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(singlenode.Text)) & " sFilename=" & """" & System.Security.SecurityElement.Escape(converter.killRoot(singlenode.Tag, sRoot)) & """" & "/>")
+                OBJDATEI.Write("<" & ElementName(singlenode) & " sFilename=" & """" & System.Security.SecurityElement.Escape(converter.killRoot(singlenode.Tag, sRoot)) & """" & "/>")
             Else
                 '<node>
-                OBJDATEI.Write("<" & System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(singlenode.Text)) & " sFilename=" & """" & System.Security.SecurityElement.Escape(converter.killRoot(singlenode.Tag, sRoot)) & """" & ">")
+                OBJDATEI.Write("<" & ElementName(singlenode) & " sFilename=" & """" & System.Security.SecurityElement.Escape(converter.killRoot(singlenode.Tag, sRoot)) & """" & ">")
             End If
 
             If singlenode.GetNodeCount(True) > 0 Then
@@ -60,6 +60,13 @@ Public Class TreeviewToXML
         OBJDATEI.Write("</" & sText & ">")
         OBJDATEI.WriteLine("")
     End Sub
+
+    ''' <summary>
+    ''' The name a node's element is written under; its opening and closing tags both use it.
+    ''' </summary>
+    Private Shared Function ElementName(ByVal node As System.Windows.Forms.TreeNode) As String
+        Return System.Xml.XmlConvert.EncodeLocalName(System.IO.Path.GetFileNameWithoutExtension(node.Text))
+    End Function
 
     Public Function killRoot(ByVal sItem As String, ByVal sRoot As String) As String
         killRoot = ""
