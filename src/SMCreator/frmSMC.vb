@@ -276,10 +276,9 @@ Public Class frmSMC
             openSitemap.Filter = "Sitemap XML files (*sitemap.xml)|*.xml"
             If openSitemap.ShowDialog() = DialogResult.OK Then
                 If CheckOpenItems(openSitemap.FileName) = False Then
+                    ' OpenSitemapfile has already set the bottom bar and the recent-files entry.
                     If Not Me.OpenSitemapfile(openSitemap.FileName, FolderTree.SelectedNode.Path) Then Exit Sub
-                    CurrentFileItem.Caption = openSitemap.FileName
                     Me.Text = Path.GetFileName(openSitemap.FileName)
-                    m_MRUItems.Add(openSitemap.FileName)
                 End If
             End If
         Catch ex As Exception
